@@ -64,7 +64,7 @@ Module JoystickInput
             'データの形式を設定します。
             _device.SetDataFormat(Microsoft.DirectX.DirectInput.DeviceDataFormat.Joystick)
             '協調レベルをバックグラウンドでの実行に設定します。
-            _device.SetCooperativeLevel(My.Forms.MainForm, Microsoft.DirectX.DirectInput.CooperativeLevelFlags.Exclusive Or Microsoft.DirectX.DirectInput.CooperativeLevelFlags.Background)
+            _device.SetCooperativeLevel(My.Forms.MainForm3, Microsoft.DirectX.DirectInput.CooperativeLevelFlags.Exclusive Or Microsoft.DirectX.DirectInput.CooperativeLevelFlags.Background)
             '軸の範囲を設定します。
             For Each deviceObject As Microsoft.DirectX.DirectInput.DeviceObjectInstance In _device.Objects
                 If 0 <> (deviceObject.ObjectId And CInt(Microsoft.DirectX.DirectInput.DeviceObjectTypeFlags.Axis)) Then
@@ -119,8 +119,8 @@ Module JoystickInput
                 _device.RunControlPanel()
             Else
                 ' Without an acquired device, the general DirectInput control panel opens, owned
-                ' by OptionsForm.
-                Microsoft.DirectX.DirectInput.Manager.RunControlPanel(My.Forms.OptionsForm)
+                ' by the Gamepad/Joystick dialog (MainForm5).
+                Microsoft.DirectX.DirectInput.Manager.RunControlPanel(My.Forms.MainForm5)
             End If
 
         End Sub

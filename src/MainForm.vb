@@ -30,8 +30,8 @@ Friend Class MainForm
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' A status text other than these two leaves the control state unchanged.
         Select Case Status.GetStatusText()
-            Case "SXStift" : Status.DisableControl()
-            Case "SXPlus" : Status.EnableControl()
+            Case "START" : Status.DisableControl()
+            Case "STOP" : Status.EnableControl()
         End Select
     End Sub
 
@@ -106,13 +106,12 @@ Friend Class MainForm
 
     Private Sub DataGridRows()
 
-        ' Edit writes rows 0 to 27 of each grid. With AllowUserToAddRows left on, the 27 added
-        ' rows plus the new-row line make those 28 rows. They must exist before FormEnable calls
-        ' Rebuild.
-        DataGridView1.Rows.Add(27)
-        DataGridView2.Rows.Add(27)
-        DataGridView3.Rows.Add(27)
-        DataGridView4.Rows.Add(27)
+        ' Edit writes rows 0 to 27 of each grid, so 28 rows are added; the new-row line below them
+        ' holds no address. They must exist before FormEnable calls Rebuild.
+        DataGridView1.Rows.Add(28)
+        DataGridView2.Rows.Add(28)
+        DataGridView3.Rows.Add(28)
+        DataGridView4.Rows.Add(28)
 
     End Sub
 

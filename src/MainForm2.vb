@@ -10,10 +10,10 @@ Partial Friend NotInheritable Class MainForm2
 
 		Dim Select_Case As String = _Common.GetStatusText
 
-		' Any status text other than exactly "OFF" or "ON" leaves manual pulse unchanged.
-		If Select_Case = "OFF" Then
+		' Any status text other than exactly "START" or "STOP" leaves manual pulse unchanged.
+		If Select_Case = "START" Then
 			_Common.DisableControl()
-		ElseIf Select_Case = "ON" Then
+		ElseIf Select_Case = "STOP" Then
 			_Common.EnableControl()
 		End If
 
@@ -322,9 +322,9 @@ Partial Friend NotInheritable Class MainForm2
 
 				Dim Select_Case As String = _Common.GetStatusText
 
-				If Select_Case = "OFF" Then
+				If Select_Case = "START" Then
 					_Common.DisableControl()
-				ElseIf Select_Case = "ON" Then
+				ElseIf Select_Case = "STOP" Then
 					_Common.EnableControl()
 				End If
 

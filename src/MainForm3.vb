@@ -25,11 +25,11 @@ Partial Friend Class MainForm3
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' "V" disables and "S" enables; any other status text also disables.
+        ' "START" disables and "STOP" enables; any other status text also disables.
         Select Case zentrale.GetStatusText
-            Case "V"
+            Case "START"
                 zentrale.DisableControl()
-            Case "S"
+            Case "STOP"
                 zentrale.EnableControl()
             Case Else
                 zentrale.DisableControl()
@@ -356,7 +356,7 @@ Partial Friend Class MainForm3
         Else
             monitor0 = Nothing
             monitor0 = New MainForm
-            monitor0.SetBus(0)
+            monitor0.Set_Ebene(0)
             monitor0.Show()
         End If
         ' A WindowState of 0 is Normal, which restores a minimized monitor.
@@ -369,7 +369,7 @@ Partial Friend Class MainForm3
         Else
             monitor2 = Nothing
             monitor2 = New MainForm
-            monitor2.SetBus(2)
+            monitor2.Set_Ebene(2)
             monitor2.Show()
         End If
         monitor2.WindowState = 0
@@ -381,7 +381,7 @@ Partial Friend Class MainForm3
         Else
             monitor1 = Nothing
             monitor1 = New MainForm
-            monitor1.SetBus(1)
+            monitor1.Set_Ebene(1)
             monitor1.Show()
         End If
         monitor1.WindowState = 0
@@ -479,9 +479,9 @@ Partial Friend Class MainForm3
             Case Keys.Space                                         'Sicherung an/aus
                 e.SuppressKeyPress = True
                 Select Case zentrale.GetStatusText
-                    Case "V"
+                    Case "START"
                         zentrale.DisableControl()
-                    Case "S"
+                    Case "STOP"
                         zentrale.EnableControl()
                     Case Else
                         zentrale.DisableControl()
@@ -507,7 +507,7 @@ Partial Friend Class MainForm3
     End Sub
 
     Private Sub LokdecoderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LokdecoderToolStripMenuItem.Click
-        SXLokdecoder.ShowDialog()
+        SettingsDialog.ShowDialog()
     End Sub
 
     Private Sub AllgemeinToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllgemeinToolStripMenuItem.Click
@@ -519,7 +519,7 @@ Partial Friend Class MainForm3
     End Sub
 
     Private Sub GamepadJoystickToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GamepadJoystickToolStripMenuItem.Click
-        GamePad.ShowDialog()
+        MainForm5.ShowDialog()
     End Sub
 
     Private Sub JToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JToolStripMenuItem.Click

@@ -85,7 +85,7 @@ Friend NotInheritable Class MainForm5
         If ProfileCombo.Text = _Profil Then
 
             ' The profile name goes under the same key that Load reads it back from.
-            Ini.SetFlag("", _Profil)
+            Ini.SetFlag("Profil", _Profil)
             Ini.SetFlag("SmoothingInvert", CStr(AxisRadioTwo.Checked))
 
             'Geschwindigkeit
@@ -168,7 +168,7 @@ Friend NotInheritable Class MainForm5
         ' ProfileCombo.Items(0) further down requires at least one device name in this list.
         ProfileCombo.Items.AddRange(Joystick.GetDeviceNames())
 
-        _Profil = Ini.GetFlag("")
+        _Profil = Ini.GetFlag("Profil")
 
         'Profilanzeige
         If _Profil <> String.Empty Then

@@ -242,7 +242,7 @@ Partial Friend NotInheritable Class SettingsDialog
         '
         Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox2.FormattingEnabled = True
-        Me.ComboBox2.Items.AddRange(New Object() {"Genel Tuş", "Yön Kontrol", "Genişlemiş Tuş", "Genişlemiş Yön Kontrol"})
+        Me.ComboBox2.Items.AddRange(New Object() {"1 Genel Tuş", "2 Yön Kontrol", "3 Genişlemiş Tuş", "4 Genişlemiş Yön Kontrol"})
         Me.ComboBox2.Location = New System.Drawing.Point(11, 209)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.Size = New System.Drawing.Size(106, 21)

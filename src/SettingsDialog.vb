@@ -26,7 +26,7 @@ Partial Class SettingsDialog
         ' With CheckBox5 ticked, the number is passed to the main form even though the dialog
         ' closes as Cancel.
         If CheckBox5.Checked Then
-            My.Forms.MainForm.NumberUpDown.Value = NumericUpDown1.Value
+            My.Forms.MainForm3.NumericUpDown1.Value = NumericUpDown1.Value
         End If
         ' ControlBox is False, so this button (also the form's CancelButton, Esc) is the only way
         ' to close.

@@ -298,7 +298,7 @@ Friend Module XmlDataStore
                 Case StringTable.GetString(1939076805)
                     Return CStr(False)
                 Case StringTable.GetString(1939071485)
-                    Return StringTable.GetString(1939076439)
+                    Return CStr(False)
                 Case StringTable.GetString(1939076439)
                     Return CStr(True)
                 Case StringTable.GetString(1939076579)

@@ -16,7 +16,7 @@ Namespace My
 
         <System.Diagnostics.DebuggerStepThrough()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.MainForm
+            Me.MainForm = My.Forms.MainForm3
         End Sub
 
         <System.Diagnostics.DebuggerStepThrough()> _

@@ -1,8 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Shared steps of the tests: a fresh settings file, the bus link, and waiting while the
-''' message loop runs so that events from the stand-ins' background threads arrive.
+''' Shared steps of the tests: a fresh settings file, the bus link, the forms' input, and waiting
+''' while the message loop runs so that events from the stand-ins' background threads arrive.
 ''' </summary>
 Friend Module Helpers
 
@@ -10,25 +10,66 @@ Friend Module Helpers
 
     ''' <summary>Deletes the settings file and takes the link down, as before a first start.</summary>
     Friend Sub FreshStart()
-        If Bus.IsConnected Then
-            For b As Byte = 0 To 2
-                Bus.FillRegisters(b)
-            Next
-            Call New DeviceController.StatusReader().DisableControl()
-            Bus.BeginDisconnect()
-            WaitFor(Function() Not Bus.IsConnected)
-        End If
+        Bus.LoadConfiguration()
+        WaitFor(Function() Bus.IsConnected)
+        For b As Byte = 0 To 2
+            Bus.FillRegisters(b)
+        Next
+        Call New DeviceController.StatusReader().DisableControl()
+        Bus.BeginDisconnect()
+        WaitFor(Function() Not Bus.IsConnected)
         For Each name As String In New String() {"S1939071709", "joystick.txt"}
             If IO.File.Exists(name) Then IO.File.Delete(name)
         Next
         Call New XmlDataStore.XmlInitializer().Initialize()
     End Sub
 
-    Friend Sub Connect()
-        Bus.LoadConfiguration()
-        WaitFor(Function() Bus.IsConnected)
-        Pump(100)
+    ''' <summary>Shows the main window as the program does and connects with "Fahrt".</summary>
+    Friend Function OpenMain() As MainForm3
+        FreshStart()
+        Dim main As MainForm3 = My.Forms.MainForm3
+        main.Show()
+        main.Button2.PerformClick()
+        WaitFor(Function() main.Button1.Enabled, "the link")
+        Return main
+    End Function
+
+    ''' <summary>Runs the form's key handling as a key press would.</summary>
+    Friend Sub PressKey(ByVal form As Form, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, New Object() {New KeyEventArgs(key)})
     End Sub
+
+    ''' <summary>Clicks a control as the mouse would (a check box toggles first).</summary>
+    Friend Sub ClickOn(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs the action on the next modal window with this title once it is shown.</summary>
+    Friend Sub WhenShown(ByVal title As String, ByVal action As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 20}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Modal AndAlso f.Visible AndAlso f.Text = title Then
+                                           timer.Dispose()
+                                           action(f)
+                                           Exit Sub
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Answers the next message or input box with this title.</summary>
+    Friend Sub Answer(ByVal title As String, ByVal button As String, Optional ByVal text As String = Nothing)
+        WhenShown(title, Sub(f)
+                             If text IsNot Nothing Then f.Controls.OfType(Of TextBox)().First().Text = text
+                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                         End Sub)
+    End Sub
+
+    Friend Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
 
     Friend Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal what As String = "condition")
         Dim limit As Date = Now.AddSeconds(5)

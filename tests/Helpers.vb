@@ -10,8 +10,7 @@ Friend Module Helpers
 
     ''' <summary>Deletes the settings file and takes the link down, as before a first start.</summary>
     Friend Sub FreshStart()
-        Bus.LoadConfiguration()
-        WaitFor(Function() Bus.IsConnected)
+        If Not Bus.IsConnected Then Connect()
         For b As Byte = 0 To 2
             Bus.FillRegisters(b)
         Next
@@ -22,6 +21,11 @@ Friend Module Helpers
             If IO.File.Exists(name) Then IO.File.Delete(name)
         Next
         Call New XmlDataStore.XmlInitializer().Initialize()
+    End Sub
+
+    Friend Sub Connect()
+        Bus.LoadConfiguration()
+        WaitFor(Function() Bus.IsConnected, "the link")
     End Sub
 
     ''' <summary>Shows the main window as the program does and connects with "Fahrt".</summary>
@@ -44,19 +48,44 @@ Friend Module Helpers
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs the action on the next modal window with this title once it is shown.</summary>
+    Private DialogFailure As Exception
+
+    ''' <summary>
+    ''' Runs the action on the next modal window with this title once it is shown. A failure in
+    ''' the action closes the window; UseDialog throws it once the window is gone.
+    ''' </summary>
     Friend Sub WhenShown(ByVal title As String, ByVal action As Action(Of Form))
+        DialogFailure = Nothing
         Dim timer As New Timer With {.Interval = 20}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
                                        If f.Modal AndAlso f.Visible AndAlso f.Text = title Then
                                            timer.Dispose()
-                                           action(f)
+                                           Try
+                                               action(f)
+                                           Catch ex As Exception
+                                               DialogFailure = ex
+                                               f.Close()
+                                           End Try
                                            Exit Sub
                                        End If
                                    Next
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>Opens a dialog from its menu item and runs the action in it.</summary>
+    Friend Sub UseDialog(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal title As String, ByVal action As Action(Of T))
+        WhenShown(title, Sub(f) action(CType(f, T)))
+        item.PerformClick()
+        If DialogFailure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(DialogFailure).Throw()
+    End Sub
+
+    ''' <summary>Replaces joystick.txt in one step, so that a poll never reads half a file.</summary>
+    Friend Sub WriteJoystick(ParamArray ByVal lines As String())
+        IO.File.WriteAllLines("joystick.tmp", New String() {"Name=Pad"}.Concat(lines))
+        If IO.File.Exists("joystick.txt") Then IO.File.Delete("joystick.txt")
+        IO.File.Move("joystick.tmp", "joystick.txt")
     End Sub
 
     ''' <summary>Answers the next message or input box with this title.</summary>

@@ -49,18 +49,22 @@ Friend Module Helpers
     End Sub
 
     Private DialogFailure As Exception
+    Private ReadOnly Handled As New List(Of Form)
 
     ''' <summary>
-    ''' Runs the action on the next modal window with this title once it is shown. A failure in
+    ''' Runs the action on the next modal window with this title once it is shown (each window once,
+    ''' so that several calls answer a prompt that comes again). A failure in
     ''' the action closes the window; UseDialog throws it once the window is gone.
     ''' </summary>
     Friend Sub WhenShown(ByVal title As String, ByVal action As Action(Of Form))
         DialogFailure = Nothing
+        Handled.RemoveAll(Function(f) Not f.Visible)
         Dim timer As New Timer With {.Interval = 20}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If f.Modal AndAlso f.Visible AndAlso f.Text = title Then
+                                       If f.Modal AndAlso f.Visible AndAlso f.Text = title AndAlso Not Handled.Contains(f) Then
                                            timer.Dispose()
+                                           Handled.Add(f)
                                            Try
                                                action(f)
                                            Catch ex As Exception

@@ -3,6 +3,7 @@
 Public Class RegisterFlags
 
     Private ReadOnly Bus As New RegisterBus
+    Private ReadOnly Bits As New BitField
 
     Public Function GetLowBits(ByVal address As Byte) As Byte
         Return Bus.ReadValue(address, 0) And CByte(&H1F)
@@ -13,36 +14,27 @@ Public Class RegisterFlags
     End Sub
 
     Public Function IsLowFlagClear(ByVal address As Byte) As Boolean
-        Return Not IsSet(address, &H20)
+        Return Not Bits.GetBit(address, 6, 0)
     End Function
 
     Public Sub SetLowFlagClear(ByVal address As Byte, ByVal value As Boolean)
-        SetMask(address, &H20, Not value)
+        Bits.SetBit(address, 6, 0, Not value)
     End Sub
 
     Public Function IsMidFlagSet(ByVal address As Byte) As Boolean
-        Return IsSet(address, &H40)
+        Return Bits.GetBit(address, 7, 0)
     End Function
 
     Public Sub SetMidFlag(ByVal address As Byte, ByVal value As Boolean)
-        SetMask(address, &H40, value)
+        Bits.SetBit(address, 7, 0, value)
     End Sub
 
     Public Function IsHighFlagSet(ByVal address As Byte) As Boolean
-        Return IsSet(address, &H80)
+        Return Bits.GetBit(address, 8, 0)
     End Function
 
     Public Sub SetHighFlag(ByVal address As Byte, ByVal value As Boolean)
-        SetMask(address, &H80, value)
-    End Sub
-
-    Private Function IsSet(ByVal address As Byte, ByVal mask As Byte) As Boolean
-        Return (Bus.ReadValue(address, 0) And mask) <> 0
-    End Function
-
-    Private Sub SetMask(ByVal address As Byte, ByVal mask As Byte, ByVal value As Boolean)
-        Dim old As Byte = Bus.ReadValue(address, 0)
-        Bus.SendWrite(address, 0, If(value, old Or mask, old And Not mask))
+        Bits.SetBit(address, 8, 0, value)
     End Sub
 
 End Class

@@ -4,10 +4,7 @@ Public Class GamepadDialogTests
 
     <Fact>
     Public Sub CapturesButtonsAxisAndHatAndSavesThemOnOK()
-        FreshStart()
-        WriteJoystick()
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
+        Dim main As MainForm3 = OpenMainOffline(Sub() WriteJoystick())
         Try
             UseDialog(Of MainForm5)(main.GamepadJoystickToolStripMenuItem, "Konfiguration",
                 Sub(dlg)
@@ -70,13 +67,13 @@ Public Class GamepadDialogTests
 
     <Fact>
     Public Sub DeleteResetAndCancelChangeNothingSaved()
-        FreshStart()
-        WriteJoystick()
-        Flags.SetFlag("Profil", "Pad")
-        Flags.SetFlag("Halt", "4")
-        Flags.SetFlag("F1", "2")
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
+        Dim main As MainForm3 = OpenMainOffline(
+            Sub()
+                WriteJoystick()
+                Flags.SetFlag("Profil", "Pad")
+                Flags.SetFlag("Halt", "4")
+                Flags.SetFlag("F1", "2")
+            End Sub)
         Try
             UseDialog(Of MainForm5)(main.GamepadJoystickToolStripMenuItem, "Konfiguration",
                 Sub(dlg)

@@ -28,15 +28,30 @@ Friend Module Helpers
         WaitFor(Function() Bus.IsConnected, "the link")
     End Sub
 
-    ''' <summary>Shows the main window as the program does and connects with "Fahrt".</summary>
-    Friend Function OpenMain() As MainForm3
+    ''' <summary>
+    ''' Shows the main window as the program does, from a fresh settings file; prepare runs
+    ''' before it, for settings that the window reads at load.
+    ''' </summary>
+    Friend Function OpenMainOffline(Optional ByVal prepare As Action = Nothing) As MainForm3
         FreshStart()
+        If prepare IsNot Nothing Then prepare()
         Dim main As MainForm3 = My.Forms.MainForm3
         main.Show()
-        main.Button2.PerformClick()
-        WaitFor(Function() main.Button1.Enabled, "the link")
         Return main
     End Function
+
+    ''' <summary>Shows the main window and connects with "Fahrt".</summary>
+    Friend Function OpenMain(Optional ByVal prepare As Action = Nothing) As MainForm3
+        Dim main As MainForm3 = OpenMainOffline(prepare)
+        SwitchLink(main, True)
+        Return main
+    End Function
+
+    ''' <summary>"Fahrt": starts or ends the link and waits until the controls follow.</summary>
+    Friend Sub SwitchLink(ByVal main As MainForm3, ByVal up As Boolean)
+        main.Button2.PerformClick()
+        WaitFor(Function() main.Button1.Enabled = up, "the link")
+    End Sub
 
     ''' <summary>Runs the form's key handling as a key press would.</summary>
     Friend Sub PressKey(ByVal form As Form, ByVal key As Keys)

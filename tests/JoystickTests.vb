@@ -33,8 +33,7 @@ Public Class JoystickTests
         Dim main As MainForm3 = My.Forms.MainForm3
         main.Show()
         Try
-            main.Button2.PerformClick()
-            WaitFor(Function() main.JToolStripMenuItem.Enabled, "the link")
+            SwitchLink(main, True)
             main.NumericUpDown1.Value = 7
             main.JToolStripMenuItem.PerformClick()
             Assert.True(main.JToolStripMenuItem.Checked)
@@ -80,8 +79,8 @@ Public Class JoystickTests
             WaitFor(Function() main.JToolStripMenuItem.Checked, "the joystick")
             WriteJoystick("Buttons=0")
             WaitFor(Function() Loco.IsMidFlagSet(9), "light")
-            main.Button2.PerformClick()
-            WaitFor(Function() Not main.JToolStripMenuItem.Checked, "the joystick stopped with the link")
+            SwitchLink(main, False)
+            Assert.False(main.JToolStripMenuItem.Checked)
         Finally
             main.Close()
         End Try

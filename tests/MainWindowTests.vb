@@ -135,11 +135,8 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub RemembersTheAddressAndConnectsAtStartWhenSet()
-        FreshStart()
         Dim ini As New XmlDataStore.PathSection
-        ini.SetPath("loremipsum", "1")
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
+        Dim main As MainForm3 = OpenMainOffline(Sub() ini.SetPath("loremipsum", "1"))
         main.NumericUpDown1.Value = 17
         main.Close()
         Assert.Equal("17", ini.GetPath("dolorsitamet"))
@@ -157,9 +154,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub AddressIsNotRememberedWhenTheSettingIsOff()
-        FreshStart()
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
+        Dim main As MainForm3 = OpenMainOffline()
         main.NumericUpDown1.Value = 17
         main.Close()
         main = My.Forms.MainForm3

@@ -4,29 +4,21 @@ Public Class MonitorTests
         GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(0, row)})
     End Sub
 
-    ''' <summary>Opens the main window with the SX1 and SX2 monitors allowed, and the link up.</summary>
-    Private Shared Function OpenMainWithAllMonitors() As MainForm3
+    ''' <summary>The SX1 and SX2 monitors allowed, as the main window reads them at load.</summary>
+    Private Shared Sub AllowAllMonitors()
         Dim texts As New XmlDataStore.TextSection
-        FreshStart()
         texts.SetText("MonitorSX1", "1")
         texts.SetText("MonitorSX2", "1")
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
-        main.Button2.PerformClick()
-        WaitFor(Function() main.Button1.Enabled, "the link")
-        Return main
-    End Function
+    End Sub
 
     <Fact>
     Public Sub MonitorMenusOpenTheirBusesAndForceReplacingOnOneAndTwo()
-        FreshStart()
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
+        Dim main As MainForm3 = OpenMainOffline()
         Try
             Assert.True(main.MonitorSX0ToolStripMenuItem.Enabled)
             Assert.False(main.MonitorSX1ToolStripMenuItem.Enabled)
             main.Close()
-            main = OpenMainWithAllMonitors()
+            main = OpenMain(AddressOf AllowAllMonitors)
             Assert.True(main.MonitorSX2ToolStripMenuItem.Enabled)
             main.MonitorSX0ToolStripMenuItem.PerformClick()
             Dim monitor0 As MainForm = OpenForm(Of MainForm)()
@@ -86,7 +78,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub AddressButtonsOpenLokreglerOrWeichenstellpult()
-        Dim main As MainForm3 = OpenMainWithAllMonitors()
+        Dim main As MainForm3 = OpenMain(AddressOf AllowAllMonitors)
         Try
             main.MonitorSX0ToolStripMenuItem.PerformClick()
             Dim monitor0 As MainForm = OpenForm(Of MainForm)()

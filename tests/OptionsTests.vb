@@ -1,18 +1,5 @@
 Public Class OptionsTests
 
-    ''' <summary>The main window with the link down, as the Optionen menu needs it.</summary>
-    Private Shared Function OpenMainOffline() As MainForm3
-        FreshStart()
-        Dim main As MainForm3 = My.Forms.MainForm3
-        main.Show()
-        Return main
-    End Function
-
-    Private Shared Sub SwitchLink(ByVal main As MainForm3, ByVal up As Boolean)
-        main.Button2.PerformClick()
-        WaitFor(Function() main.Button1.Enabled = up, "the link")
-    End Sub
-
     <Fact>
     Public Sub ZentraleSavesTheCentralTypeThatTheMainWindowShows()
         Dim main As MainForm3 = OpenMainOffline()

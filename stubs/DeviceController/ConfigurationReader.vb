@@ -32,44 +32,38 @@ Public Class ConfigurationReader
     End Sub
 
     Public Sub StartWriteConfiguration(ByVal extendedValues As Boolean)
-        RunInBackground(Sub()
-                            Reached = RegisterBus.Connected
-                            If Reached Then
-                                Dim written As ConfigurationData = Pending
-                                If Not extendedValues Then
-                                    written.InputOne = Decoder.InputOne
-                                    written.InputTwo = Decoder.InputTwo
-                                    written.InputThree = Decoder.InputThree
-                                    written.Polarity = Decoder.Polarity
-                                    written.Filter = Decoder.Filter
-                                End If
-                                Decoder = written
-                                Message = "Decoder geschrieben"
-                            Else
-                                Message = "Keine Verbindung: Decoder nicht geschrieben"
-                            End If
-                            RaiseEvent Failure()
-                        End Sub)
+        RegisterBus.RunInBackground(Sub()
+                                        Reached = RegisterBus.Connected
+                                        If Reached Then
+                                            Dim written As ConfigurationData = Pending
+                                            If Not extendedValues Then
+                                                written.InputOne = Decoder.InputOne
+                                                written.InputTwo = Decoder.InputTwo
+                                                written.InputThree = Decoder.InputThree
+                                                written.Polarity = Decoder.Polarity
+                                                written.Filter = Decoder.Filter
+                                            End If
+                                            Decoder = written
+                                            Message = "Decoder geschrieben"
+                                        Else
+                                            Message = "Keine Verbindung: Decoder nicht geschrieben"
+                                        End If
+                                        RaiseEvent Failure()
+                                    End Sub)
     End Sub
 
     Public Sub StartReadConfiguration(ByVal extendedValues As Boolean)
-        RunInBackground(Sub()
-                            Reached = RegisterBus.Connected
-                            If Reached Then
-                                Result = Decoder
-                                Extended = extendedValues
-                                Message = "Decoder gelesen"
-                            Else
-                                Message = "Keine Verbindung: Decoder nicht gelesen"
-                            End If
-                            RaiseEvent Success()
-                        End Sub)
-    End Sub
-
-    Private Shared Sub RunInBackground(ByVal work As Threading.ThreadStart)
-        Dim worker As New Threading.Thread(work)
-        worker.IsBackground = True
-        worker.Start()
+        RegisterBus.RunInBackground(Sub()
+                                        Reached = RegisterBus.Connected
+                                        If Reached Then
+                                            Result = Decoder
+                                            Extended = extendedValues
+                                            Message = "Decoder gelesen"
+                                        Else
+                                            Message = "Keine Verbindung: Decoder nicht gelesen"
+                                        End If
+                                        RaiseEvent Success()
+                                    End Sub)
     End Sub
 
     ''' <summary>True when the last operation reached the decoder.</summary>

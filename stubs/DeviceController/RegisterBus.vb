@@ -48,11 +48,15 @@ Public Class RegisterBus
     End Sub
 
     Private Shared Sub SwitchLink(ByVal up As Boolean)
-        Dim worker As New Threading.Thread(Sub()
-                                               Threading.Thread.Sleep(20)
-                                               Connected = up
-                                               RaiseTrigger()
-                                           End Sub)
+        RunInBackground(Sub()
+                            Threading.Thread.Sleep(20)
+                            Connected = up
+                            RaiseTrigger()
+                        End Sub)
+    End Sub
+
+    Friend Shared Sub RunInBackground(ByVal work As Threading.ThreadStart)
+        Dim worker As New Threading.Thread(work)
         worker.IsBackground = True
         worker.Start()
     End Sub

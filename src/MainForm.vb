@@ -106,8 +106,12 @@ Friend Class MainForm
 
     Private Sub DataGridRows()
 
-        ' Edit writes rows 0 to 27 of each grid, so 28 rows are added; the new-row line below them
-        ' holds no address. They must exist before FormEnable calls Rebuild.
+        ' Edit writes rows 0 to 27 of each grid, so exactly 28 rows are added, with no new-row line
+        ' below them. They must exist before FormEnable calls Rebuild.
+        DataGridView1.AllowUserToAddRows = False
+        DataGridView2.AllowUserToAddRows = False
+        DataGridView3.AllowUserToAddRows = False
+        DataGridView4.AllowUserToAddRows = False
         DataGridView1.Rows.Add(28)
         DataGridView2.Rows.Add(28)
         DataGridView3.Rows.Add(28)

@@ -44,6 +44,7 @@ Public Class MonitorTests
             Bus.SendWrite(111, 0, 9)
             main.MonitorSX0ToolStripMenuItem.PerformClick()
             Dim monitor As MainForm = OpenForm(Of MainForm)()
+            Assert.All({monitor.DataGridView1, monitor.DataGridView2, monitor.DataGridView3, monitor.DataGridView4}, Sub(grid) Assert.Equal(28, grid.Rows.Count))
             Assert.Equal(27, CInt(monitor.DataGridView1(0, 27).Value))
             Assert.Equal(55, CInt(monitor.DataGridView2(0, 27).Value))
             Assert.Equal(83, CInt(monitor.DataGridView3(0, 27).Value))

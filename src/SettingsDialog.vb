@@ -24,8 +24,8 @@ Partial Class SettingsDialog
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         ' With CheckBox5 ticked, the number is passed to the main form even though the dialog
-        ' closes as Cancel.
-        If CheckBox5.Checked Then
+        ' closes as Cancel; a number above the main form's range (0–103) is not passed.
+        If CheckBox5.Checked AndAlso NumericUpDown1.Value <= My.Forms.MainForm3.NumericUpDown1.Maximum Then
             My.Forms.MainForm3.NumericUpDown1.Value = NumericUpDown1.Value
         End If
         ' ControlBox is False, so this button (also the form's CancelButton, Esc) is the only way

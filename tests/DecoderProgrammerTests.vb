@@ -161,6 +161,14 @@ Public Class DecoderProgrammerTests
                 dlg.Cancel_Button.PerformClick()
                 Assert.Equal(25D, main.NumericUpDown1.Value)
             End Sub)
+        UseProgrammer(
+            Sub(dlg, main)
+                dlg.NumericUpDown1.Value = 110
+                dlg.CheckBox5.Checked = True
+                dlg.Cancel_Button.PerformClick()
+                Assert.Equal(DialogResult.Cancel, dlg.DialogResult)
+                Assert.Equal(1D, main.NumericUpDown1.Value)
+            End Sub)
     End Sub
 
 End Class

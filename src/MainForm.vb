@@ -160,20 +160,20 @@ Friend Class MainForm
 
     ''' <summary>
     ''' Bus events for any other level are ignored. Edit reads the shared fields Adresse and
-    ''' SXEvent, so they are set before the call is marshalled to the UI thread.
+    ''' SXEvent, so they are set only on the UI thread, where the full Rebuild sets them too.
     ''' </summary>
     Private Sub Rebuild(ByVal Adr As Byte, ByVal e As Byte, ByVal Data As Byte)
 
-        Adresse = Adr
-        SXEvent = Data
         If e = BefehlErsetzen Then
 
             Try
                 If Me.InvokeRequired Then
-                    Me.Invoke(New MethodInvoker(AddressOf Edit))
+                    Me.Invoke(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf Rebuild), Adr, e, Data)
                     Exit Sub
                 End If
 
+                Adresse = Adr
+                SXEvent = Data
                 Edit()
 
             Catch ex As Exception

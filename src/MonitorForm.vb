@@ -34,13 +34,13 @@ Partial Friend NotInheritable Class MonitorForm
 
         ' Only messages for the chosen address are kept, and command id &H6F is dropped even then.
         If y = receiveID And x <> &H6F Then
-            cid = x
-            page = z
-            ' The handler may be raised off the UI thread, so the text box is updated through
-            ' Invoke.
+            ' The handler may be raised off the UI thread, so the whole message is handed to the
+            ' UI thread through Invoke, and write's fields are set only there.
             If TextBox1.InvokeRequired Then
-                TextBox1.Invoke(New MethodInvoker(AddressOf write))
+                TextBox1.Invoke(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf read), x, y, z)
             Else
+                cid = x
+                page = z
                 write()
             End If
         End If

@@ -59,7 +59,19 @@ Public Class MonitorTests
             Call New XmlDataStore.PathSection().SetPath("LSB", "1")
             Bus.SendWrite(61, 0, 5)
             Assert.Equal("00000101", monitor.DataGridView3(2, 5).Value)
+            ' A write from another thread while the full redraw runs shows at its own address.
+            Dim writeDuringRedraw As DataGridViewCellEventHandler = Nothing
+            writeDuringRedraw = Sub(sender, e)
+                                    If e.RowIndex = 10 AndAlso e.ColumnIndex = 2 Then
+                                        RemoveHandler monitor.DataGridView1.CellValueChanged, writeDuringRedraw
+                                        Dim writer As New Threading.Thread(Sub() Bus.SendWrite(5, 0, 99))
+                                        writer.Start()
+                                        writer.Join(300)
+                                    End If
+                                End Sub
+            AddHandler monitor.DataGridView1.CellValueChanged, writeDuringRedraw
             monitor.Button2.PerformClick()
+            WaitFor(Function() CInt(monitor.DataGridView1(1, 5).Value) = 99, "address 5")
             Assert.Equal("10100000", monitor.DataGridView3(2, 4).Value)
             Assert.Equal("Modus: START", monitor.ToolStripStatusLabel1.Text)
             monitor.Button2.PerformClick()
@@ -114,10 +126,16 @@ Public Class MonitorTests
             Dim monitor As MainForm = OpenForm(Of MainForm)()
             ClickOn(monitor.Button4)
             Dim log As MonitorForm = OpenForm(Of MonitorForm)()
-            Bus.SendWrite(12, 0, 5)
+            monitor.Close()
+            Dim writer As New Threading.Thread(Sub() Bus.SendWrite(12, 0, 5))
+            writer.Start()
+            writer.Join(300)
+            Bus.SendWrite(14, 0, 6)
+            Pump(100)
             Bus.SendWrite(111, 0, 1)
             Bus.SendWrite(13, 1, 5)
             Assert.Contains("CID = 12:5:00000101", log.TextBox1.Text)
+            Assert.Contains("CID = 14:6", log.TextBox1.Text)
             Assert.DoesNotContain("CID = 111", log.TextBox1.Text)
             Assert.DoesNotContain("CID = 13", log.TextBox1.Text)
             log.Close()

@@ -943,6 +943,11 @@ Friend NotInheritable Class MainForm5
         CAxis = False
         CPov = False
 
+        ' A capture that was waiting ends with its selection, so it cannot fire for the next one.
+        WaitButton = False
+        WaitPov = False
+        WaitAxis = False
+
         'Reset Button
         For Each Ctl As Control In AxisGroup.Controls
             If TypeOf Ctl Is TextBox Then

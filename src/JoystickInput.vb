@@ -48,6 +48,10 @@ Module JoystickInput
         ''' <param name="productName">検索するジョイスティックデバイス名称</param>
         Public Function AcquireDevice(ByVal productName As String) As Boolean
 
+            ' The previous device is released first, so a name that is no longer attached leaves no
+            ' device behind and AcquireDevice returns False.
+            If _device IsNot Nothing Then _device.Dispose()
+            _device = Nothing
             '該当するデバイスを検索し、デバイスインスタンスを参照します。
             For Each instance As Microsoft.DirectX.DirectInput.DeviceInstance In Microsoft.DirectX.DirectInput.Manager.GetDevices(Microsoft.DirectX.DirectInput.DeviceClass.GameControl, Microsoft.DirectX.DirectInput.EnumDevicesFlags.AttachedOnly)
                 ' The first attached controller whose product name matches exactly is used, and
@@ -128,7 +132,8 @@ Module JoystickInput
         ''' <summary>
         ''' ボタン処理スレッドを開始します。
         ''' </summary>
-        Friend Sub Start()
+        ''' <returns>False when the device could not be acquired and no worker runs.</returns>
+        Friend Function Start() As Boolean
 
             Dim magnitude As Integer
             Try
@@ -181,12 +186,13 @@ Module JoystickInput
                 _thread.IsBackground = True
                 _stopRequested = False
                 _thread.Start()
+                Return True
 
             Catch ex As System.Exception
-
+                Return False
             End Try
 
-        End Sub
+        End Function
 
         ''' <summary>
         ''' 実行中のボタン処理スレッドを停止します。
@@ -195,10 +201,10 @@ Module JoystickInput
 
             _stopRequested = True
             Try
-                ' The wait runs only if the worker reads exactly Running at this moment. DoEvents
-                ' keeps the UI message loop serving while the worker ends.
-                If _thread.ThreadState = Threading.ThreadState.Running Then
-                    Do While _thread.ThreadState <> Threading.ThreadState.Stopped
+                ' The wait runs unless Stop is called by the worker itself, from one of its event
+                ' handlers. DoEvents keeps the UI message loop serving while the worker ends.
+                If _thread.IsAlive AndAlso _thread IsNot Threading.Thread.CurrentThread Then
+                    Do While _thread.IsAlive
                         System.Windows.Forms.Application.DoEvents()
                     Loop
                 End If
@@ -344,8 +350,7 @@ Module JoystickInput
         Public Function Start() As Boolean
 
             If Initialize() Then
-                Joystick.Start()
-                Return True
+                Return Joystick.Start()
             End If
             Return False
 

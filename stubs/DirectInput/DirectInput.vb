@@ -135,6 +135,10 @@ Public Class Device
     Public Sub RunControlPanel()
     End Sub
 
+    ''' <summary>The stand-in holds no handle of the controller, so there is nothing to release.</summary>
+    Public Sub Dispose()
+    End Sub
+
     ''' <summary>Reads the controller file again.</summary>
     Public Sub Poll()
         Dim values As Dictionary(Of String, String) = Manager.ReadValues()

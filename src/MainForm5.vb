@@ -321,9 +321,11 @@ Friend NotInheritable Class MainForm5
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
 
-        ' Opens the selected device's control panel without changing the active profile.
+        ' Opens the selected device's control panel without changing the active profile: the
+        ' profile's device is acquired again for the next capture.
         Joystick.AcquireDevice(ProfileCombo.Text)
         Joystick.ShowControlPanel()
+        Joystick.AcquireDevice(_Profil)
 
     End Sub
 

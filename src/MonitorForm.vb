@@ -2,9 +2,9 @@ Partial Friend NotInheritable Class MonitorForm
 
     Private WithEvents SX As DeviceController.RegisterBus = New DeviceController.RegisterBus
 
-    Private cid As Byte
-    Private page As Byte
-    Private receiveID As Byte = 0
+    Private writeAddress As Byte
+    Private writeValue As Byte
+    Private bus As Byte = 0
 
     Public Sub New()
 
@@ -15,54 +15,54 @@ Partial Friend NotInheritable Class MonitorForm
 
     Private Sub MonitorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TextBox1.Text = "Receiving Data From Port " & TimeOfDay
-        SX.AddRegisterWriteHandler(AddressOf Me.read)
+        SX.AddRegisterWriteHandler(AddressOf Me.OnWrite)
     End Sub
 
     Private Sub MonitorForm_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosing
-        SX.RemoveRegisterWriteHandler(AddressOf Me.read)
+        SX.RemoveRegisterWriteHandler(AddressOf Me.OnWrite)
     End Sub
 
-    Public Sub SetFilterId(ByVal rx As Byte)
-        receiveID = rx
+    Public Sub SetFilterId(ByVal bus As Byte)
+        Me.bus = bus
     End Sub
 
-    Private Sub write()
-        TextBox1.AppendText(vbCrLf & getNow(Now) & ": CID = " & cid & ":" & page & ":" & fu(page) & vbCrLf)
+    Private Sub AppendEntry()
+        TextBox1.AppendText(vbCrLf & FormatTime(Now) & ": CID = " & writeAddress & ":" & writeValue & ":" & ToBits(writeValue) & vbCrLf)
     End Sub
 
-    Private Sub read(ByVal x As Byte, ByVal y As Byte, ByVal z As Byte)
+    Private Sub OnWrite(ByVal address As Byte, ByVal bus As Byte, ByVal value As Byte)
 
-        ' Only messages for the chosen address are kept, and command id &H6F is dropped even then.
-        If y = receiveID And x <> &H6F Then
+        ' Only writes on the chosen bus are kept, and address &H6F is dropped even then.
+        If bus = Me.bus And address <> &H6F Then
             ' The handler may be raised off the UI thread, so the whole message is handed to the
-            ' UI thread through Invoke, and write's fields are set only there.
+            ' UI thread through Invoke, and AppendEntry's fields are set only there.
             If TextBox1.InvokeRequired Then
-                TextBox1.Invoke(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf read), x, y, z)
+                TextBox1.Invoke(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf OnWrite), address, bus, value)
             Else
-                cid = x
-                page = z
-                write()
+                writeAddress = address
+                writeValue = value
+                AppendEntry()
             End If
         End If
 
     End Sub
 
-    Private Function fu(ByVal x As Byte) As String
-        Dim exp As Byte
-        Dim res As String = String.Empty
-        For exp = 1 To 8
-            ' Bits are listed most significant first: exp 1 tests mask 128 and exp 8 tests mask 1,
+    Private Function ToBits(ByVal value As Byte) As String
+        Dim bit As Byte
+        Dim bits As String = String.Empty
+        For bit = 1 To 8
+            ' Bits are listed most significant first: bit 1 tests mask 128 and bit 8 tests mask 1,
             ' so 5 gives "00000101".
-            If (CLng(x) And CLng(256 / (2 ^ exp))) Then
-                res = res & "1"
+            If value And 256 / (2 ^ bit) Then
+                bits = bits & "1"
             Else
-                res = res & "0"
+                bits = bits & "0"
             End If
         Next
-        Return res
+        Return bits
     End Function
 
-    Private Function getNow(ByVal d As Date) As String
+    Private Function FormatTime(ByVal d As Date) As String
 
         ' Parts are not zero-padded, so 9:05:03.007 shows as "9:5:3:7".
         Return d.Hour & ":" & d.Minute & ":" & d.Second & ":" & d.Millisecond

@@ -10,11 +10,11 @@ Friend Class MainForm
 
     'Referenz auf den empfangen/zu empfangenen Schaltbefehlen
     Private Adresse As Byte
-    Private SXEvent As Byte
+    Private Daten As Byte
     ''' <summary>
     ''' 0 is the level shown when no other level is set before loading.
     ''' </summary>
-    Private BefehlErsetzen As Byte = 0
+    Private Ebene As Byte = 0
 
     Private DefaultConfig As New XmlDataStore.PathSection
     Private LSBModus As Boolean
@@ -24,7 +24,7 @@ Friend Class MainForm
 #Region "Sendemethoden"
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        SX.FillRegisters(BefehlErsetzen)
+        SX.FillRegisters(Ebene)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -63,15 +63,15 @@ Friend Class MainForm
 
         ' At any level other than 0, the mode is forced to replacing the target level and can no
         ' longer be changed.
-        If BefehlErsetzen <> 0 Then
+        If Ebene <> 0 Then
             RadioButton1.Checked = False
             RadioButton2.Checked = True
             GroupBox1.Enabled = False
         End If
 
         ToolStripStatusLabel1.Text = "Modus: " & Status.GetStatusText()
-        Text = "Moduladresse: " & BefehlErsetzen
-        Button3.Text = "Sende Stop (" & BefehlErsetzen
+        Text = "Moduladresse: " & Ebene
+        Button3.Text = "Sende Stop (" & Ebene
         Rebuild()
 
     End Sub
@@ -80,7 +80,7 @@ Friend Class MainForm
 
 #Region "Form-Handles"
 
-    Private Sub binärsenden_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The DEBUG check ignores case and matches anywhere in the command line.
         If InStr(UCase(Command), "DEBUG") > 0 Then Button4.Visible = True
@@ -96,7 +96,7 @@ Friend Class MainForm
         KeyPreview = True
     End Sub
 
-    Private Sub binärsenden_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' The bus handlers are removed on closing so the bus no longer calls into this form.
         SX.RemoveRegisterWriteHandler(AddressOf Rebuild)
@@ -135,7 +135,7 @@ Friend Class MainForm
         For Adr As Byte = 0 To 111
 
             Adresse = Adr
-            SXEvent = SX.ReadValue(Adr, BefehlErsetzen)
+            Daten = SX.ReadValue(Adr, Ebene)
             Edit()
 
         Next
@@ -144,7 +144,7 @@ Friend Class MainForm
 
     Friend Function Get_Ebene() As Byte
 
-        Return BefehlErsetzen
+        Return Ebene
 
     End Function
 
@@ -154,26 +154,26 @@ Friend Class MainForm
     ''' </summary>
     Friend Sub Set_Ebene(ByVal Ebene As Byte)
 
-        BefehlErsetzen = Ebene
+        Me.Ebene = Ebene
 
     End Sub
 
     ''' <summary>
     ''' Bus events for any other level are ignored. Edit reads the shared fields Adresse and
-    ''' SXEvent, so they are set only on the UI thread, where the full Rebuild sets them too.
+    ''' Daten, so they are set only on the UI thread, where the full Rebuild sets them too.
     ''' </summary>
-    Private Sub Rebuild(ByVal Adr As Byte, ByVal e As Byte, ByVal Data As Byte)
+    Private Sub Rebuild(ByVal Adr As Byte, ByVal Bus As Byte, ByVal Data As Byte)
 
-        If e = BefehlErsetzen Then
+        If Bus = Ebene Then
 
             Try
                 If Me.InvokeRequired Then
-                    Me.Invoke(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf Rebuild), Adr, e, Data)
+                    Me.Invoke(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf Rebuild), Adr, Bus, Data)
                     Exit Sub
                 End If
 
                 Adresse = Adr
-                SXEvent = Data
+                Daten = Data
                 Edit()
 
             Catch ex As Exception
@@ -208,26 +208,26 @@ Friend Class MainForm
 
         If 0 <= Adresse And Adresse <= 27 Then
             DataGridView1(0, Adresse).Value = Adresse
-            DataGridView1(1, Adresse).Value = SXEvent
-            DataGridView1(2, Adresse).Value = Get_Wert(SXEvent)
+            DataGridView1(1, Adresse).Value = Daten
+            DataGridView1(2, Adresse).Value = Get_Wert(Daten)
         End If
 
         If 28 <= Adresse And Adresse <= 55 Then
             DataGridView2(0, Adresse - 28).Value = Adresse
-            DataGridView2(1, Adresse - 28).Value = SXEvent
-            DataGridView2(2, Adresse - 28).Value = Get_Wert(SXEvent)
+            DataGridView2(1, Adresse - 28).Value = Daten
+            DataGridView2(2, Adresse - 28).Value = Get_Wert(Daten)
         End If
 
         If 56 <= Adresse And Adresse <= 83 Then
             DataGridView3(0, Adresse - 56).Value = Adresse
-            DataGridView3(1, Adresse - 56).Value = SXEvent
-            DataGridView3(2, Adresse - 56).Value = Get_Wert(SXEvent)
+            DataGridView3(1, Adresse - 56).Value = Daten
+            DataGridView3(2, Adresse - 56).Value = Get_Wert(Daten)
         End If
 
         If 84 <= Adresse And Adresse <= 111 Then
             DataGridView4(0, Adresse - 84).Value = Adresse
-            DataGridView4(1, Adresse - 84).Value = SXEvent
-            DataGridView4(2, Adresse - 84).Value = Get_Wert(SXEvent)
+            DataGridView4(1, Adresse - 84).Value = Daten
+            DataGridView4(2, Adresse - 84).Value = Get_Wert(Daten)
         End If
 
     End Sub
@@ -264,7 +264,7 @@ Friend Class MainForm
                 Dialog.Show()
             Else
                 Dim Dialog As New BitSettingsForm
-                Dialog.SetSlot(BefehlErsetzen)
+                Dialog.SetSlot(Ebene)
                 Dialog.SetBankNumber(e.RowIndex)
                 Dialog.Show()
             End If
@@ -281,7 +281,7 @@ Friend Class MainForm
                 Dialog.Show()
             Else
                 Dim Dialog As New BitSettingsForm
-                Dialog.SetSlot(BefehlErsetzen)
+                Dialog.SetSlot(Ebene)
                 Dialog.SetBankNumber(e.RowIndex + 28)
                 Dialog.Show()
             End If
@@ -298,7 +298,7 @@ Friend Class MainForm
                 Dialog.Show()
             Else
                 Dim Dialog As New BitSettingsForm
-                Dialog.SetSlot(BefehlErsetzen)
+                Dialog.SetSlot(Ebene)
                 Dialog.SetBankNumber(e.RowIndex + 56)
                 Dialog.Show()
             End If
@@ -318,19 +318,19 @@ Friend Class MainForm
                     Dialog.SetSelectedValue(e.RowIndex + 84)
                 Else
                     Dim Dialog As New BitSettingsForm
-                    Dialog.SetSlot(BefehlErsetzen)
+                    Dialog.SetSlot(Ebene)
                     Dialog.Show()
                     Dialog.SetBankNumber(e.RowIndex + 84)
                 End If
             Else
-                If BefehlErsetzen > 0 Then
+                If Ebene > 0 Then
                     If RadioButton1.Checked = True Then
                         Dim Dialog As New MainForm2
                         Dialog.Show()
                         Dialog.SetSelectedValue(e.RowIndex + 84)
                     Else
                         Dim Dialog As New BitSettingsForm
-                        Dialog.SetSlot(BefehlErsetzen)
+                        Dialog.SetSlot(Ebene)
                         Dialog.Show()
                         Dialog.SetBankNumber(e.RowIndex + 84)
                     End If
@@ -357,10 +357,10 @@ Friend Class MainForm
 
     End Function
 
-    Private Sub StatusModus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         Dim Dialog As New MonitorForm
-        Dialog.SetFilterId(BefehlErsetzen)
+        Dialog.SetFilterId(Ebene)
         Dialog.Show()
 
     End Sub

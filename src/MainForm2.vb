@@ -2,19 +2,19 @@ Partial Friend NotInheritable Class MainForm2
 
 	Private WithEvents SX As New DeviceController.RegisterBus
 
-	Private X As New DeviceController.RegisterFlags
+	Private Lokdecoder As New DeviceController.RegisterFlags
 
-	Private _Common As New DeviceController.StatusReader
+	Private Zentrale As New DeviceController.StatusReader
 
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-		Dim Select_Case As String = _Common.GetStatusText
+		Dim StatusText As String = Zentrale.GetStatusText
 
 		' Any status text other than exactly "START" or "STOP" leaves manual pulse unchanged.
-		If Select_Case = "START" Then
-			_Common.DisableControl()
-		ElseIf Select_Case = "STOP" Then
-			_Common.EnableControl()
+		If StatusText = "START" Then
+			Zentrale.DisableControl()
+		ElseIf StatusText = "STOP" Then
+			Zentrale.EnableControl()
 		End If
 
 	End Sub
@@ -23,13 +23,13 @@ Partial Friend NotInheritable Class MainForm2
 
 		Me.Text = NumericUpDown1.Value & " - Channel Options"
 
-		TextBox1.Text = X.GetLowBits(GetSelectedValue)
+		TextBox1.Text = Lokdecoder.GetLowBits(GetSelectedValue)
 
 		SX.AddRegisterWriteHandler(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf IncomingMessage))
 
-		SX.AddTriggerHandler(New DeviceController.RegisterBus.TriggerHandler(AddressOf LevelManuallyChanged))
+		SX.AddTriggerHandler(New DeviceController.RegisterBus.TriggerHandler(AddressOf SXstate))
 		' Set control enablement and the title once at load, before any trigger arrives.
-		LevelManuallyChanged()
+		SXstate()
 
 		RefreshMe()
 		KeyPreview = True
@@ -41,14 +41,14 @@ Partial Friend NotInheritable Class MainForm2
 		' A new delegate to the same method on the same instance compares equal to the one added
 		' at load.
 		SX.RemoveRegisterWriteHandler(New DeviceController.RegisterBus.RegisterWriteHandler(AddressOf IncomingMessage))
-		SX.RemoveTriggerHandler(New DeviceController.RegisterBus.TriggerHandler(AddressOf LevelManuallyChanged))
+		SX.RemoveTriggerHandler(New DeviceController.RegisterBus.TriggerHandler(AddressOf SXstate))
 
 	End Sub
 
-	Private Sub IncomingMessage(ByVal channel As Byte, ByVal type As Byte, ByVal level As Byte)
-		' Only type 0 messages refresh the form, and only for the selected channel or channel 127.
+	Private Sub IncomingMessage(ByVal address As Byte, ByVal bus As Byte, ByVal value As Byte)
+		' Only bus 0 writes refresh the form, and only for the selected address or address 127.
 		' All others are ignored.
-		If ((CDec(channel) = NumericUpDown1.Value) Or (channel = 127)) And (type = 0) Then
+		If ((address = NumericUpDown1.Value) Or (address = 127)) And (bus = 0) Then
 			Try
 
 				' Device callbacks can arrive off the UI thread, so the refresh is marshalled with
@@ -73,14 +73,14 @@ Partial Friend NotInheritable Class MainForm2
 		' While disconnected, the controls keep the last values shown.
 		If SX.IsConnected Then
 
-			CheckBox1.Checked = X.IsMidFlagSet(GetSelectedValue)
+			CheckBox1.Checked = Lokdecoder.IsMidFlagSet(GetSelectedValue)
 
-			CheckBox2.Checked = X.IsHighFlagSet(GetSelectedValue)
+			CheckBox2.Checked = Lokdecoder.IsHighFlagSet(GetSelectedValue)
 
 			' Exactly one radio button is checked: Relay when the low flag is not clear, Servo
 			' when it is.
-			RadioButton1.Checked = Not X.IsLowFlagClear(GetSelectedValue)
-			RadioButton2.Checked = X.IsLowFlagClear(GetSelectedValue)
+			RadioButton1.Checked = Not Lokdecoder.IsLowFlagClear(GetSelectedValue)
+			RadioButton2.Checked = Lokdecoder.IsLowFlagClear(GetSelectedValue)
 
 			' Detach the handler so that showing a value read from the device does not call
 			' SetLowBits and write the same value back.
@@ -88,13 +88,13 @@ Partial Friend NotInheritable Class MainForm2
 
 			' TrackBar.Value throws ArgumentOutOfRangeException outside 0 to 31, the slider's
 			' range.
-			TrackBar1.Value = X.GetLowBits(GetSelectedValue)
+			TrackBar1.Value = Lokdecoder.GetLowBits(GetSelectedValue)
 
 			' Reattach only after the value is set, so slider moves by the user still write to the
 			' device.
 			AddHandler TrackBar1.ValueChanged, AddressOf TrackBar1_ValueChanged
 
-			TextBox1.Text = X.GetLowBits(GetSelectedValue)
+			TextBox1.Text = Lokdecoder.GetLowBits(GetSelectedValue)
 
 		End If
 
@@ -120,7 +120,7 @@ Partial Friend NotInheritable Class MainForm2
 
 		End If
 
-		ToolStripStatusLabel1.Text = "Manual Pulse: " & _Common.GetStatusText
+		ToolStripStatusLabel1.Text = "Manual Pulse: " & Zentrale.GetStatusText
 		Me.Text = NumericUpDown1.Value & " - Channel Options"
 		RefreshMe()
 
@@ -132,9 +132,9 @@ Partial Friend NotInheritable Class MainForm2
 	Private Sub CheckBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.Click
 
 		If CheckBox1.Checked Then
-			X.SetMidFlag(GetSelectedValue, True)
+			Lokdecoder.SetMidFlag(GetSelectedValue, True)
 		Else
-			X.SetMidFlag(GetSelectedValue, False)
+			Lokdecoder.SetMidFlag(GetSelectedValue, False)
 		End If
 
 	End Sub
@@ -142,29 +142,29 @@ Partial Friend NotInheritable Class MainForm2
 	Private Sub CheckBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
 
 		If CheckBox2.Checked Then
-			X.SetHighFlag(GetSelectedValue, True)
+			Lokdecoder.SetHighFlag(GetSelectedValue, True)
 		Else
-			X.SetHighFlag(GetSelectedValue, False)
+			Lokdecoder.SetHighFlag(GetSelectedValue, False)
 		End If
 
 	End Sub
 
 	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
-		If X.IsHighFlagSet(GetSelectedValue) = True Then
-			X.SetHighFlag(GetSelectedValue, False)
+		If Lokdecoder.IsHighFlagSet(GetSelectedValue) = True Then
+			Lokdecoder.SetHighFlag(GetSelectedValue, False)
 		Else
-			X.SetHighFlag(GetSelectedValue, True)
+			Lokdecoder.SetHighFlag(GetSelectedValue, True)
 		End If
 
 	End Sub
 
 	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-		If X.IsMidFlagSet(GetSelectedValue) = True Then
-			X.SetMidFlag(GetSelectedValue, False)
+		If Lokdecoder.IsMidFlagSet(GetSelectedValue) = True Then
+			Lokdecoder.SetMidFlag(GetSelectedValue, False)
 		Else
-			X.SetMidFlag(GetSelectedValue, True)
+			Lokdecoder.SetMidFlag(GetSelectedValue, True)
 		End If
 
 	End Sub
@@ -175,29 +175,29 @@ Partial Friend NotInheritable Class MainForm2
 
 	Private Sub TrackBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-		X.SetLowBits(GetSelectedValue, TrackBar1.Value)
+		Lokdecoder.SetLowBits(GetSelectedValue, TrackBar1.Value)
 
 	End Sub
 
 	Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
-		If X.IsLowFlagClear(GetSelectedValue) = True Then
-			X.SetLowFlagClear(GetSelectedValue, False)
+		If Lokdecoder.IsLowFlagClear(GetSelectedValue) = True Then
+			Lokdecoder.SetLowFlagClear(GetSelectedValue, False)
 		Else
-			X.SetLowFlagClear(GetSelectedValue, True)
+			Lokdecoder.SetLowFlagClear(GetSelectedValue, True)
 		End If
 
 	End Sub
 
 	Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
 
-		X.SetLowFlagClear(GetSelectedValue, False)
+		Lokdecoder.SetLowFlagClear(GetSelectedValue, False)
 
 	End Sub
 
 	Private Sub RadioButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
 
-		X.SetLowFlagClear(GetSelectedValue, True)
+		Lokdecoder.SetLowFlagClear(GetSelectedValue, True)
 
 	End Sub
 
@@ -208,10 +208,10 @@ Partial Friend NotInheritable Class MainForm2
 
 	End Function
 
-	Public Sub SetSelectedValue(ByVal X As Integer)
+	Public Sub SetSelectedValue(ByVal value As Integer)
 
 		' Values outside 0 to 103 throw ArgumentOutOfRangeException.
-		NumericUpDown1.Value = X
+		NumericUpDown1.Value = value
 
 	End Sub
 
@@ -223,7 +223,7 @@ Partial Friend NotInheritable Class MainForm2
 
 	Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
-		X.SetLowBits(GetSelectedValue, 0)
+		Lokdecoder.SetLowBits(GetSelectedValue, 0)
 
 	End Sub
 
@@ -232,13 +232,13 @@ Partial Friend NotInheritable Class MainForm2
 	''' </summary>
 	Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
 		If Me.InvokeRequired Then
-			Me.Invoke(New MethodInvoker(AddressOf LevelManuallyChanged))
+			Me.Invoke(New MethodInvoker(AddressOf SXstate))
 		Else
-			LevelManuallyChanged()
+			SXstate()
 		End If
 	End Sub
 
-	Private Sub LevelManuallyChanged()
+	Private Sub SXstate()
 
 		Try
 
@@ -265,52 +265,52 @@ Partial Friend NotInheritable Class MainForm2
 
 				' This keeps the level within 0 to 31, the slider's range. At 31, Up does nothing,
 				' and at 0, Down does nothing.
-				If X.GetLowBits(GetSelectedValue) < 31 Then
-					X.SetLowBits(GetSelectedValue, X.GetLowBits(GetSelectedValue) + 1)
+				If Lokdecoder.GetLowBits(GetSelectedValue) < 31 Then
+					Lokdecoder.SetLowBits(GetSelectedValue, Lokdecoder.GetLowBits(GetSelectedValue) + 1)
 				End If
 
 			Case Keys.Down
 				e.SuppressKeyPress = True
 
-				If X.GetLowBits(GetSelectedValue) > 0 Then
-					X.SetLowBits(GetSelectedValue, X.GetLowBits(GetSelectedValue) - 1)
+				If Lokdecoder.GetLowBits(GetSelectedValue) > 0 Then
+					Lokdecoder.SetLowBits(GetSelectedValue, Lokdecoder.GetLowBits(GetSelectedValue) - 1)
 				End If
 
 
 			Case Keys.Right
 				e.SuppressKeyPress = True
 
-				X.SetLowFlagClear(GetSelectedValue, True)
+				Lokdecoder.SetLowFlagClear(GetSelectedValue, True)
 
 
 			Case Keys.Left
 				e.SuppressKeyPress = True
 
-				X.SetLowFlagClear(GetSelectedValue, False)
+				Lokdecoder.SetLowFlagClear(GetSelectedValue, False)
 
 
 			Case Keys.L
 				e.SuppressKeyPress = True
 
-				If X.IsMidFlagSet(GetSelectedValue) Then
-					X.SetMidFlag(GetSelectedValue, False)
+				If Lokdecoder.IsMidFlagSet(GetSelectedValue) Then
+					Lokdecoder.SetMidFlag(GetSelectedValue, False)
 				Else
-					X.SetMidFlag(GetSelectedValue, True)
+					Lokdecoder.SetMidFlag(GetSelectedValue, True)
 				End If
 
 			Case Keys.F
 				e.SuppressKeyPress = True
 
-				If X.IsHighFlagSet(GetSelectedValue) Then
-					X.SetHighFlag(GetSelectedValue, False)
+				If Lokdecoder.IsHighFlagSet(GetSelectedValue) Then
+					Lokdecoder.SetHighFlag(GetSelectedValue, False)
 				Else
-					X.SetHighFlag(GetSelectedValue, True)
+					Lokdecoder.SetHighFlag(GetSelectedValue, True)
 				End If
 
 			Case Keys.H
 				e.SuppressKeyPress = True
 
-				X.SetLowBits(GetSelectedValue, 0)
+				Lokdecoder.SetLowBits(GetSelectedValue, 0)
 
 			Case Keys.A
 				e.SuppressKeyPress = True
@@ -320,12 +320,12 @@ Partial Friend NotInheritable Class MainForm2
 			Case Keys.Space
 				e.SuppressKeyPress = True
 
-				Dim Select_Case As String = _Common.GetStatusText
+				Dim StatusText As String = Zentrale.GetStatusText
 
-				If Select_Case = "START" Then
-					_Common.DisableControl()
-				ElseIf Select_Case = "STOP" Then
-					_Common.EnableControl()
+				If StatusText = "START" Then
+					Zentrale.DisableControl()
+				ElseIf StatusText = "STOP" Then
+					Zentrale.EnableControl()
 				End If
 
 		End Select

@@ -8,13 +8,13 @@ Partial Friend Class MainForm3
     Dim monitor0 As New MainForm
     Dim monitor1 As New MainForm
     Dim monitor2 As New MainForm
-    Dim sxchanged As Boolean
-    Dim white As Boolean
+    Dim sx2Enabled As Boolean
+    Dim dccEnabled As Boolean
     Dim config As New XmlDataStore.XmlInitializer
-    Dim language As New XmlDataStore.TextSection
+    Dim texte As New XmlDataStore.TextSection
     Dim ini As New XmlDataStore.PathSection
-    Dim verbindung As New XmlDataStore.ProfileSection
-    Dim fahrtrichtung As New XmlDataStore.FlagSection
+    Dim profil As New XmlDataStore.ProfileSection
+    Dim flags As New XmlDataStore.FlagSection
 
     Public Sub New()
         MyBase.New()
@@ -38,16 +38,15 @@ Partial Friend Class MainForm3
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         config.Initialize()                                            'Konfiguration aus Datei laden'
-        Dim addressee As Boolean = ini.GetPath("loremipsum")     'eingestellte Adresse aus Datei in Schieberegler, wenn das Feature aktiviert wurde (konfigurierbar)'
-        If addressee Then
+        If ini.GetPath("loremipsum") Then     'eingestellte Adresse aus Datei in Schieberegler, wenn das Feature aktiviert wurde (konfigurierbar)'
             ' The stored address must lie in NumericUpDown1's range of 0 to 103, otherwise setting
             ' Value throws. Setting it also raises ValueChanged before the bus handlers are
             ' registered.
             NumericUpDown1.Value = CInt(ini.GetPath("dolorsitamet"))
         End If
         joystick.SetCurrentButton(NumericUpDown1.Value)                       'eingestellte Adresse an joystick klassen übergeben'
-        ToolStripStatusLabel1.Text = verbindung.ReadCurrentValue & " " & zentrale.GetStatusText             'Kompletter Status der Zentrale'
-        ToolStripStatusLabel2.Text = language.GetText("SX") & " " & language.GetText("Command") & " " & language.GetText("CPU")
+        ToolStripStatusLabel1.Text = profil.ReadCurrentValue & " " & zentrale.GetStatusText             'Kompletter Status der Zentrale'
+        ToolStripStatusLabel2.Text = texte.GetText("SX") & " " & texte.GetText("Command") & " " & texte.GetText("CPU")
         TextBox1.Text = CStr(Lokdecoder.GetLowBits(GetSelectedAddress()))              'zu beginn Fahrstufeanzeige auf die des Lokdecoders einstellen'
         ' The handlers are registered before the optional start below, so events raised while
         ' starting reach the form.
@@ -57,7 +56,7 @@ Partial Friend Class MainForm3
         ' arrives.
         SXstate()
         sxstateevent()
-        If language.GetText("Startup") = "On" Then               'Ist es so konfiguriert, wird das Programm nach beginn der detectierung des SX-Bus gestartet.
+        If texte.GetText("Startup") = "On" Then               'Ist es so konfiguriert, wird das Programm nach beginn der detectierung des SX-Bus gestartet.
             ToolStripStatusLabel1.Text = "Anwendung wird gestartet, bitte warten.."
             ' The form is repainted so the wait text is shown before LoadConfiguration runs.
             Me.Refresh()
@@ -151,22 +150,22 @@ Partial Friend Class MainForm3
     End Sub
 
     Friend Sub SXstate2()
-        Select Case verbindung.GetValue("SX")
+        Select Case profil.GetValue("SX")
             Case "Power on"
-                white = False
-                sxchanged = False
+                dccEnabled = False
+                sx2Enabled = False
             Case "Short circuit"
-                white = False
-                sxchanged = False
+                dccEnabled = False
+                sx2Enabled = False
             Case "NBL short circuit"
-                white = False
-                sxchanged = False
+                dccEnabled = False
+                sx2Enabled = False
             Case "OverTemp"
-                white = True
-                sxchanged = True
+                dccEnabled = True
+                sx2Enabled = True
             Case "Powerrail breakdown"
-                white = True
-                sxchanged = True
+                dccEnabled = True
+                sx2Enabled = True
         End Select
         If SX.IsConnected Then
             Button1.Enabled = True
@@ -176,39 +175,39 @@ Partial Friend Class MainForm3
             RadioButton2.Enabled = True
             TrackBar1.Enabled = True
 
-            ' Status texts not listed here leave white and sxchanged as they were; every listed
-            ' case sets both to the same value.
-            Select Case verbindung.GetValue("SX")
+            ' Status texts not listed here leave dccEnabled and sx2Enabled as they were; every
+            ' listed case sets both to the same value.
+            Select Case profil.GetValue("SX")
                 Case "Power on"
-                    white = False
-                    sxchanged = False
+                    dccEnabled = False
+                    sx2Enabled = False
                 Case "Short circuit"
-                    white = False
-                    sxchanged = False
+                    dccEnabled = False
+                    sx2Enabled = False
                 Case "NBL short circuit"
-                    white = False
-                    sxchanged = False
+                    dccEnabled = False
+                    sx2Enabled = False
                 Case "OverTemp"
-                    white = True
-                    sxchanged = True
+                    dccEnabled = True
+                    sx2Enabled = True
                 Case "Powerrail breakdown"
-                    white = True
-                    sxchanged = True
+                    dccEnabled = True
+                    sx2Enabled = True
             End Select
 
             LokdecoderToolStripMenuItem.Enabled = True
             ' The SX2 and DCC programming items are enabled only for "OverTemp" and "Powerrail
             ' breakdown".
-            SX2LokdecoderToolStripMenuItem.Enabled = sxchanged
-            DCCLokdecoderToolStripMenuItem.Enabled = white
+            SX2LokdecoderToolStripMenuItem.Enabled = sx2Enabled
+            DCCLokdecoderToolStripMenuItem.Enabled = dccEnabled
             ' Options can only be opened while the bus link is stopped.
             OptionenToolStripMenuItem.Enabled = False
-            ToolStripStatusLabel2.Text = language.GetText("SX") & " " & language.GetText("Command") & " " & language.GetText("CPU")
+            ToolStripStatusLabel2.Text = texte.GetText("SX") & " " & texte.GetText("Command") & " " & texte.GetText("CPU")
 
             JToolStripMenuItem.Enabled = True
             ' The joystick is started automatically only if the flag is set and it is not already
             ' running; the address is passed again after a successful start.
-            If CBool(fahrtrichtung.GetFlag("Startup")) Then
+            If CBool(flags.GetFlag("Startup")) Then
                 If JToolStripMenuItem.Checked = False Then
                     If joystick.Start Then
                         joystick.SetCurrentButton(NumericUpDown1.Value)
@@ -236,14 +235,14 @@ Partial Friend Class MainForm3
         End If
         ' These texts must be values CBool accepts, such as "True", "False" or a number, otherwise
         ' the conversion throws.
-        MonitorSX0ToolStripMenuItem.Enabled = CBool(language.GetText("MonitorSX0"))
-        MonitorSX1ToolStripMenuItem.Enabled = CBool(language.GetText("MonitorSX1"))
-        MonitorSX2ToolStripMenuItem.Enabled = CBool(language.GetText("MonitorSX2"))
-        ToolStripStatusLabel3.Enabled = CBool(language.GetText("MonitorSX0"))
-        ToolStripStatusLabel4.Enabled = CBool(language.GetText("MonitorSX1"))
-        ToolStripStatusLabel5.Enabled = CBool(language.GetText("MonitorSX2"))
+        MonitorSX0ToolStripMenuItem.Enabled = CBool(texte.GetText("MonitorSX0"))
+        MonitorSX1ToolStripMenuItem.Enabled = CBool(texte.GetText("MonitorSX1"))
+        MonitorSX2ToolStripMenuItem.Enabled = CBool(texte.GetText("MonitorSX2"))
+        ToolStripStatusLabel3.Enabled = CBool(texte.GetText("MonitorSX0"))
+        ToolStripStatusLabel4.Enabled = CBool(texte.GetText("MonitorSX1"))
+        ToolStripStatusLabel5.Enabled = CBool(texte.GetText("MonitorSX2"))
         ResetToolStripMenuItem.Enabled = SX.IsConnected
-        ToolStripStatusLabel1.Text = verbindung.ReadCurrentValue & " " & zentrale.GetStatusText
+        ToolStripStatusLabel1.Text = profil.ReadCurrentValue & " " & zentrale.GetStatusText
         ' SXstate2 is Friend and may be called directly from another thread, so the refresh is
         ' marshalled here as well.
         If Me.InvokeRequired Then
@@ -340,9 +339,7 @@ Partial Friend Class MainForm3
     End Sub
 
     Private Sub ResetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripMenuItem.Click
-        Dim resetr As Integer
-        resetr = MsgBox("Zentrale neu starten ?", MsgBoxStyle.YesNo, "Reset")   'Nachfrage'
-        If resetr = MsgBoxResult.Yes Then
+        If MsgBox("Zentrale neu starten ?", MsgBoxStyle.YesNo, "Reset") = MsgBoxResult.Yes Then   'Nachfrage'
             ' This runs only after the user confirms with Yes.
             SX.FillRegisters(0)
         End If
@@ -354,37 +351,34 @@ Partial Friend Class MainForm3
         If monitor0.Created Then
             monitor0.Activate()
         Else
-            monitor0 = Nothing
             monitor0 = New MainForm
             monitor0.Set_Ebene(0)
             monitor0.Show()
         End If
-        ' A WindowState of 0 is Normal, which restores a minimized monitor.
-        monitor0.WindowState = 0
+        ' Normal restores a minimized monitor.
+        monitor0.WindowState = FormWindowState.Normal
     End Sub
 
     Private Sub MonitorSX2ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MonitorSX2ToolStripMenuItem.Click
         If monitor2.Created Then
             monitor2.Activate()
         Else
-            monitor2 = Nothing
             monitor2 = New MainForm
             monitor2.Set_Ebene(2)
             monitor2.Show()
         End If
-        monitor2.WindowState = 0
+        monitor2.WindowState = FormWindowState.Normal
     End Sub
 
     Private Sub MonitorSX1ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MonitorSX1ToolStripMenuItem.Click
         If monitor1.Created Then
             monitor1.Activate()
         Else
-            monitor1 = Nothing
             monitor1 = New MainForm
             monitor1.Set_Ebene(1)
             monitor1.Show()
         End If
-        monitor1.WindowState = 0
+        monitor1.WindowState = FormWindowState.Normal
     End Sub
 
     Private Sub SX2LokdecoderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SX2LokdecoderToolStripMenuItem.Click
@@ -421,7 +415,6 @@ Partial Friend Class MainForm3
     End Sub
 
     Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        Dim x As Byte
         Select Case e.KeyCode
             Case Keys.Up                                            'Fahrtstufe + 1
                 ' SuppressKeyPress keeps the key away from the focused control, so the arrow keys
@@ -431,15 +424,13 @@ Partial Friend Class MainForm3
                 ' nothing, and at 0 Down does nothing.
                 If Lokdecoder.GetLowBits(GetSelectedAddress) < 31 Then
                     ' The address is at most 103, so it fits in a Byte.
-                    x = GetSelectedAddress()
-                    Lokdecoder.SetLowBits(CByte(GetSelectedAddress), CByte(Lokdecoder.GetLowBits(CByte(x)) + 1))
+                    Lokdecoder.SetLowBits(CByte(GetSelectedAddress), CByte(Lokdecoder.GetLowBits(GetSelectedAddress) + 1))
                 End If
 
             Case Keys.Down                                          'Fahrtstufe - 1
                 e.SuppressKeyPress = True
                 If Lokdecoder.GetLowBits(GetSelectedAddress) > 0 Then
-                    x = GetSelectedAddress()
-                    Lokdecoder.SetLowBits(CByte(GetSelectedAddress), CByte(Lokdecoder.GetLowBits(CByte(x)) - 1))
+                    Lokdecoder.SetLowBits(CByte(GetSelectedAddress), CByte(Lokdecoder.GetLowBits(GetSelectedAddress) - 1))
                 End If
 
             Case Keys.Right                                         'Fahrtrichtung

@@ -10,7 +10,7 @@ Friend NotInheritable Class MainForm5
 #Region " Variablen "
 
     Dim Ini As New XmlDataStore.FlagSection
-    Dim IO As New XmlDataStore.TextSection
+    Dim Texte As New XmlDataStore.TextSection
 
     Private WithEvents Joystick As New JoystickInput.JoystickDevice
 
@@ -207,7 +207,7 @@ Friend NotInheritable Class MainForm5
 
         ' Only ports whose SX0 to SX2 entry is "LPT" are offered, named "LPT0" to "LPT2".
         For i As Byte = 0 To 2
-            If IO.GetText("SX" & CStr(i)) = "LPT" Then
+            If Texte.GetText("SX" & CStr(i)) = "LPT" Then
                 StepCombo.Items.Add("LPT" & CStr(i))
             End If
         Next i
@@ -258,15 +258,15 @@ Friend NotInheritable Class MainForm5
 
         Next
 
-        Dim col2 As New Collection
+        Dim col As New Collection
 
-        For Each CtL1 As Control In FunctionGroup.Controls
-            If TypeOf CtL1 Is CheckBox Then
-                col2.Add(CtL1)
+        For Each Ctl As Control In FunctionGroup.Controls
+            If TypeOf Ctl Is CheckBox Then
+                col.Add(Ctl)
             End If
         Next
 
-        For Each Chk As CheckBox In col2
+        For Each Chk As CheckBox In col
             Chk.Checked = CBool(Ini.GetFlag(Chk.Name))
         Next
 

@@ -4,19 +4,19 @@
 ''' </summary>
 Public NotInheritable Class SXInterface
 
-    Dim IO As New XmlDataStore.TextSection
+    Dim texte As New XmlDataStore.TextSection
 
     Private Sub SXInterface_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each Ctl As Control In Controls
-            If TypeOf Ctl Is TextBox Then Ctl.Text = IO.GetText(Ctl.Name)
-            If TypeOf Ctl Is CheckBox Then CType(Ctl, CheckBox).Checked = CBool(IO.GetText(Ctl.Name))
+            If TypeOf Ctl Is TextBox Then Ctl.Text = texte.GetText(Ctl.Name)
+            If TypeOf Ctl Is CheckBox Then CType(Ctl, CheckBox).Checked = CBool(texte.GetText(Ctl.Name))
         Next
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         For Each Ctl As Control In Controls
-            If TypeOf Ctl Is TextBox Then IO.SetText(Ctl.Name, Ctl.Text)
-            If TypeOf Ctl Is CheckBox Then IO.SetText(Ctl.Name, CStr(CType(Ctl, CheckBox).Checked))
+            If TypeOf Ctl Is TextBox Then texte.SetText(Ctl.Name, Ctl.Text)
+            If TypeOf Ctl Is CheckBox Then texte.SetText(Ctl.Name, CStr(CType(Ctl, CheckBox).Checked))
         Next
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

@@ -4,14 +4,14 @@
 ''' </summary>
 Public NotInheritable Class SXLogik
 
-    Dim verbindung As New XmlDataStore.ProfileSection
+    Dim profil As New XmlDataStore.ProfileSection
 
     Private Sub SXLogik_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ListBox1.SelectedItem = verbindung.GetValue("SX")
+        ListBox1.SelectedItem = profil.GetValue("SX")
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        If ListBox1.SelectedIndex >= 0 Then verbindung.SetValue("SX", CStr(ListBox1.SelectedItem))
+        If ListBox1.SelectedIndex >= 0 Then profil.SetValue("SX", CStr(ListBox1.SelectedItem))
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -106,7 +106,7 @@ Module JoystickInput
                 Dim names(count - 1) As String
                 count = 0
                 For Each instance As Microsoft.DirectX.DirectInput.DeviceInstance In Microsoft.DirectX.DirectInput.Manager.GetDevices(Microsoft.DirectX.DirectInput.DeviceClass.GameControl, Microsoft.DirectX.DirectInput.EnumDevicesFlags.AllDevices)
-                    names(count) = instance.ProductName.ToString
+                    names(count) = instance.ProductName
                     count += 1
                 Next instance
                 Return names
@@ -308,10 +308,10 @@ Module JoystickInput
 
         End Sub
 
-        Public Delegate Sub ButtonPressedHandler(ByVal p0 As Byte)
-        Public Delegate Sub AxisChangedHandler(ByVal p0 As Byte, ByVal p1 As Integer)
-        Public Delegate Sub PovChangedHandler(ByVal p0 As Byte, ByVal p1 As Integer)
-        Public Delegate Sub ButtonReleasedHandler(ByVal p0 As Byte)
+        Public Delegate Sub ButtonPressedHandler(ByVal index As Byte)
+        Public Delegate Sub AxisChangedHandler(ByVal index As Byte, ByVal value As Integer)
+        Public Delegate Sub PovChangedHandler(ByVal index As Byte, ByVal angle As Integer)
+        Public Delegate Sub ButtonReleasedHandler(ByVal index As Byte)
 
     End Class
 
@@ -325,13 +325,13 @@ Module JoystickInput
         Private _bits As DeviceController.BitField
 
         ''' <summary>
-        ''' 使用するゲームパッドのインデックスを示します。
+        ''' The loco address that the joystick drives.
         ''' </summary>
-        Private _playerIndex As Byte
-        Private _playerFixed As Boolean
-        Private _bitBase As Byte
-        Private _bitOffset As Byte
-        Private _autoFire As Boolean
+        Private _address As Byte
+        Private _addressFixed As Boolean
+        Private _turnoutAddress As Byte
+        Private _turnoutBus As Byte
+        Private _turnoutFixed As Boolean
 
         Public Sub New()
 
@@ -341,9 +341,9 @@ Module JoystickInput
             _status = New DeviceController.StatusReader
             _registers = New DeviceController.RegisterFlags
             _bits = New DeviceController.BitField
-            ' This starts True, so a SetCurrentButton call before Initialize leaves _bitBase
+            ' This starts True, so a SetAddress call before Initialize leaves _turnoutAddress
             ' alone.
-            _autoFire = True
+            _turnoutFixed = True
 
         End Sub
 
@@ -366,20 +366,20 @@ Module JoystickInput
 
         End Sub
 
-        Public Function GetCurrentButton() As Byte
+        Public Function GetAddress() As Byte
 
-            Return _playerIndex
+            Return _address
 
         End Function
 
-        Public Sub SetCurrentButton(ByVal index As Byte)
+        Public Sub SetAddress(ByVal address As Byte)
 
-            ' Ignored while the player number is fixed in the settings. With auto-fire off the bit
-            ' base follows the player index, so a base of 10 and player 2 give 12.
-            If Not _playerFixed Then
-                _playerIndex = index
-                If Not _autoFire Then
-                    _bitBase = CByte(_config.GetFlag(StringTable.GetString(1939076752))) + _playerIndex
+            ' Ignored while the loco address is fixed in the settings. With the turnout address not
+            ' fixed it follows the loco address, so a setting of 10 and address 2 give 12.
+            If Not _addressFixed Then
+                _address = address
+                If Not _turnoutFixed Then
+                    _turnoutAddress = CByte(_config.GetFlag(StringTable.GetString(1939076752))) + _address
                 End If
             End If
 
@@ -399,7 +399,7 @@ Module JoystickInput
                 For i As Byte = 0 To _buttons.GetUpperBound(0)
                     _buttons(i)._pressed = False
                     _buttons(i)._action = 255
-                    _buttons(i)._toggle = False
+                    _buttons(i)._holdOnly = False
                 Next
                 For i As Byte = 0 To _axes.GetUpperBound(0)
                     _axes(i).Mode = 255
@@ -413,19 +413,19 @@ Module JoystickInput
                     _povs(i).Angle = -1
                 Next i
                 '次に各ボタンが対応する動作を割り当てる
-                'START
+                'Licht
                 If _config.GetFlag(StringTable.GetString(1939076472)) <> String.Empty Then
                     _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076472))))._action = 254
-                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076472))))._toggle = False
+                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076472))))._holdOnly = False
                 End If
-                'B,C,D
+                'F0 bis F8
                 For i As Byte = 0 To 8
                     If _config.GetFlag(StringTable.GetString(1939076464) & i) <> String.Empty Then
                         _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076464) & i)))._action = i
-                        _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076464) & i)))._toggle = CBool(_config.GetFlag(StringTable.GetString(1939076456) & i))
+                        _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076464) & i)))._holdOnly = CBool(_config.GetFlag(StringTable.GetString(1939076456) & i))
                     End If
                 Next
-                'ズーム
+                'Achse
                 If _config.GetFlag(StringTable.GetString(1939076448)) <> String.Empty Then
                     ' A true setting gives mode 0, a level taken directly from the stick position.
                     ' False gives mode 1, stepping with auto-repeat.
@@ -435,41 +435,40 @@ Module JoystickInput
                         _axes(CByte(_config.GetFlag(StringTable.GetString(1939076448)))).Mode = 1
                     End If
                 End If
-                'スクロール
+                'POV
                 If _config.GetFlag(StringTable.GetString(1939076424)) <> String.Empty Then
                     _povs(CByte(_config.GetFlag(StringTable.GetString(1939076424)))).Mode = 0
                 End If
-                'XWMT
+                'Halt
                 If _config.GetFlag(StringTable.GetString(1939076414)) <> String.Empty Then
                     _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076414))))._action = 253
-                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076414))))._toggle = False
+                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076414))))._holdOnly = False
                 End If
-                'STBF
+                'AUS
                 If _config.GetFlag(StringTable.GetString(1939076405)) <> String.Empty Then
                     _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076405))))._action = 252
-                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076405))))._toggle = False
+                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076405))))._holdOnly = False
                 End If
-                'ALT
+                'START
                 If _config.GetFlag(StringTable.GetString(1939076395)) <> String.Empty Then
                     _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076395))))._action = 251
-                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076395))))._toggle = False
+                    _buttons(CByte(_config.GetFlag(StringTable.GetString(1939076395))))._holdOnly = False
                 End If
-                '自動発射の設定
-                _autoFire = CBool(_config.GetFlag(StringTable.GetString(1939076383)))
-                ' _bitOffset comes from the settings only with auto-fire on and is 0 otherwise.
-                ' _bitBase here has no player index added, unlike in SetCurrentButton with
-                ' auto-fire off.
-                _bitBase = CByte(_config.GetFlag(StringTable.GetString(1939076752)))
-                If _autoFire Then
-                    _bitOffset = CByte(_config.GetFlag(StringTable.GetString(1939076360)))
+                'Feste Weichenadresse
+                _turnoutFixed = CBool(_config.GetFlag(StringTable.GetString(1939076383)))
+                ' _turnoutBus comes from the settings only with a fixed turnout address and is 0
+                ' otherwise. _turnoutAddress here has no loco address added, unlike in SetAddress.
+                _turnoutAddress = CByte(_config.GetFlag(StringTable.GetString(1939076752)))
+                If _turnoutFixed Then
+                    _turnoutBus = CByte(_config.GetFlag(StringTable.GetString(1939076360)))
                 Else
-                    _bitOffset = 0
+                    _turnoutBus = 0
                 End If
-                'ジョイスティックの有効・無効
-                _playerFixed = CBool(_config.GetFlag(StringTable.GetString(1939076607)))
-                'プレイヤー番号
-                If _playerFixed Then
-                    _playerIndex = CByte(_config.GetFlag(StringTable.GetString(1939076588)))
+                'Feste Lokadresse
+                _addressFixed = CBool(_config.GetFlag(StringTable.GetString(1939076607)))
+                'Lokadresse
+                If _addressFixed Then
+                    _address = CByte(_config.GetFlag(StringTable.GetString(1939076588)))
                 End If
                 'アナログスティックのキーリピート設定
                 _repeatInterval = Math.Abs(CShort(_config.GetFlag(StringTable.GetString(1939076579))))
@@ -488,51 +487,49 @@ Module JoystickInput
         'ボタンが押されたとき
         Private Sub OnButtonPressed(ByVal index As Byte) Handles Joystick.ButtonPressed
 
-            Dim status As String
             Select Case _buttons(index)._action
                 Case 0
-                    ' With _toggle True the flag is held: it is set here and cleared on release.
+                    ' With _holdOnly True the flag is held: it is set here and cleared on release.
                     ' With False each press flips it, and release does nothing.
-                    If _buttons(index)._toggle = True Then
-                        _registers.SetHighFlag(_playerIndex, True)
+                    If _buttons(index)._holdOnly = True Then
+                        _registers.SetHighFlag(_address, True)
                     Else
-                        If _registers.IsHighFlagSet(_playerIndex) Then
-                            _registers.SetHighFlag(_playerIndex, False)
+                        If _registers.IsHighFlagSet(_address) Then
+                            _registers.SetHighFlag(_address, False)
                         Else
-                            _registers.SetHighFlag(_playerIndex, True)
+                            _registers.SetHighFlag(_address, True)
                         End If
                     End If
                 Case 251
-                    status = _status.GetStatusText
                     ' Switches control according to the current status text. Any other text does
                     ' nothing.
-                    Select Case status
+                    Select Case _status.GetStatusText
                         Case StringTable.GetString(1939076395)
                             _status.DisableControl()
                         Case StringTable.GetString(1939076553)
                             _status.EnableControl()
                     End Select
                 Case 252
-                    _bus.SendWrite(_playerIndex, 0, 0)
+                    _bus.SendWrite(_address, 0, 0)
                 Case 253
-                    _registers.SetLowBits(_playerIndex, 0)
+                    _registers.SetLowBits(_address, 0)
                 Case 254
-                    If _registers.IsMidFlagSet(_playerIndex) Then
-                        _registers.SetMidFlag(_playerIndex, False)
+                    If _registers.IsMidFlagSet(_address) Then
+                        _registers.SetMidFlag(_address, False)
                     Else
-                        _registers.SetMidFlag(_playerIndex, True)
+                        _registers.SetMidFlag(_address, True)
                     End If
                 Case 255
                 Case 1, 2, 3, 4, 5, 6, 7, 8
-                    ' Bit actions run only while the base is at most 103.
-                    If _bitBase >= 0 And _bitBase <= 103 Then
-                        If _buttons(index)._toggle = True Then
-                            _bits.SetBit(_bitBase, _buttons(index)._action, _bitOffset, True)
+                    ' Bit actions run only while the turnout address is at most 103.
+                    If _turnoutAddress >= 0 And _turnoutAddress <= 103 Then
+                        If _buttons(index)._holdOnly = True Then
+                            _bits.SetBit(_turnoutAddress, _buttons(index)._action, _turnoutBus, True)
                         Else
-                            If _bits.GetBit(_bitBase, _buttons(index)._action, _bitOffset) Then
-                                _bits.SetBit(_bitBase, _buttons(index)._action, _bitOffset, False)
+                            If _bits.GetBit(_turnoutAddress, _buttons(index)._action, _turnoutBus) Then
+                                _bits.SetBit(_turnoutAddress, _buttons(index)._action, _turnoutBus, False)
                             Else
-                                _bits.SetBit(_bitBase, _buttons(index)._action, _bitOffset, True)
+                                _bits.SetBit(_turnoutAddress, _buttons(index)._action, _turnoutBus, True)
                             End If
                         End If
                     End If
@@ -546,13 +543,13 @@ Module JoystickInput
             Select Case _buttons(index)._action
 
                 Case 0
-                    If _buttons(index)._toggle = True Then
-                        _registers.SetHighFlag(_playerIndex, False)
+                    If _buttons(index)._holdOnly = True Then
+                        _registers.SetHighFlag(_address, False)
                     End If
                 Case 255
                 Case 1, 2, 3, 4, 5, 6, 7, 8
-                    If _buttons(index)._toggle = True Then
-                        _bits.SetBit(_bitBase, _buttons(index)._action, _bitOffset, False)
+                    If _buttons(index)._holdOnly = True Then
+                        _bits.SetBit(_turnoutAddress, _buttons(index)._action, _turnoutBus, False)
                     End If
 
             End Select
@@ -560,41 +557,41 @@ Module JoystickInput
         End Sub
 
         'アナログスティックが動いたとき。
-        Private Sub OnAxisChanged(ByVal index As Byte, ByVal p1 As Integer) Handles Joystick.AxisChanged
+        Private Sub OnAxisChanged(ByVal index As Byte, ByVal value As Integer) Handles Joystick.AxisChanged
 
             Select Case _axes(index).Mode
                 Case 0
                     ' Values come from the -31..31 scaling. A negative value sets the clear flag,
                     ' a positive one clears it and 0 leaves it. The level becomes the magnitude,
                     ' written only when it differs.
-                    If p1 >= -31 And p1 <= 31 Then
-                        Dim level As Integer = _registers.GetLowBits(_playerIndex)
-                        Dim clear As Boolean = _registers.IsLowFlagClear(_playerIndex)
-                        If p1 < 0 And clear = False Then _registers.SetLowFlagClear(_playerIndex, True)
-                        If p1 > 0 And clear = True Then _registers.SetLowFlagClear(_playerIndex, False)
-                        If level <> Math.Abs(p1) Then _registers.SetLowBits(_playerIndex, CByte(Math.Abs(p1)))
+                    If value >= -31 And value <= 31 Then
+                        Dim level As Integer = _registers.GetLowBits(_address)
+                        Dim clear As Boolean = _registers.IsLowFlagClear(_address)
+                        If value < 0 And clear = False Then _registers.SetLowFlagClear(_address, True)
+                        If value > 0 And clear = True Then _registers.SetLowFlagClear(_address, False)
+                        If level <> Math.Abs(value) Then _registers.SetLowBits(_address, CByte(Math.Abs(value)))
                     End If
                 Case 1
-                    Select Case p1
+                    Select Case value
                         Case 0 'アナログスティックの位置が中心の時
                         ' Only a value of exactly ±30 steps the level, which after scaling means a
                         ' raw reading of 330 to 339. Every other deflection does nothing.
                         Case 30, -30
-                            Dim level As Integer = _registers.GetLowBits(_playerIndex)
-                            Dim clear As Boolean = _registers.IsLowFlagClear(_playerIndex)
+                            Dim level As Integer = _registers.GetLowBits(_address)
+                            Dim clear As Boolean = _registers.IsLowFlagClear(_address)
                             ' The clear flag acts as the sign, and clear False makes the level
                             ' negative. A stick value of 30 lowers the signed level by one and -30
                             ' raises it: level 3 with clear False is -3, and 30 makes it -4. The
                             ' magnitude is capped at 31, and the flag flips when the sign crosses
                             ' zero.
                             If clear = False Then level = (level * -1)
-                            level = CInt(level - (p1 / 30))
-                            If level > 0 And clear = False Then _registers.SetLowFlagClear(_playerIndex, True)
-                            If level < 0 And clear = True Then _registers.SetLowFlagClear(_playerIndex, False)
+                            level = CInt(level - (value / 30))
+                            If level > 0 And clear = False Then _registers.SetLowFlagClear(_address, True)
+                            If level < 0 And clear = True Then _registers.SetLowFlagClear(_address, False)
                             If Math.Abs(level) <= 31 Then
-                                _registers.SetLowBits(_playerIndex, CByte(Math.Abs(level)))
+                                _registers.SetLowBits(_address, CByte(Math.Abs(level)))
                             Else
-                                _registers.SetLowBits(_playerIndex, CByte(31))
+                                _registers.SetLowBits(_address, 31)
                             End If
                     End Select
             End Select
@@ -604,7 +601,7 @@ Module JoystickInput
         'POVコントローラが動いたとき
         Private Sub OnPovChanged(ByVal index As Byte, ByVal angle As Integer) Handles Joystick.PovChanged
 
-            If _povs(index).Mode = 0 Then 'スクロールが有効なとき
+            If _povs(index).Mode = 0 Then 'POVが有効なとき
                 Dim level As Byte
                 ' Angles are in hundredths of a degree, so 9000 is 90°.
                 Select Case angle
@@ -612,15 +609,15 @@ Module JoystickInput
                     Case 0 '上
                         ' Up and down step the level within 0..31. Right and left set the clear
                         ' flag true or false, each written only when it differs.
-                        level = _registers.GetLowBits(_playerIndex)
-                        If level < 31 Then _registers.SetLowBits(_playerIndex, CByte(level + 1))
+                        level = _registers.GetLowBits(_address)
+                        If level < 31 Then _registers.SetLowBits(_address, CByte(level + 1))
                     Case 9000 '右
-                        If _registers.IsLowFlagClear(_playerIndex) = False Then _registers.SetLowFlagClear(_playerIndex, True)
+                        If _registers.IsLowFlagClear(_address) = False Then _registers.SetLowFlagClear(_address, True)
                     Case 18000 '下
-                        level = _registers.GetLowBits(_playerIndex)
-                        If level > 0 Then _registers.SetLowBits(_playerIndex, CByte(level - 1))
+                        level = _registers.GetLowBits(_address)
+                        If level > 0 Then _registers.SetLowBits(_address, CByte(level - 1))
                     Case 27000 '左
-                        If _registers.IsLowFlagClear(_playerIndex) = True Then _registers.SetLowFlagClear(_playerIndex, False)
+                        If _registers.IsLowFlagClear(_address) = True Then _registers.SetLowFlagClear(_address, False)
                 End Select
 
             End If
@@ -642,7 +639,7 @@ Module JoystickInput
 
         Public _pressed As Boolean        'このボタンが選択されたかを示す
         Public _action As Byte           'ボタンに割り当てる動作
-        Public _toggle As Boolean        'ボタンが押されている時のみ動作させるならば True
+        Public _holdOnly As Boolean        'ボタンが押されている時のみ動作させるならば True
 
     End Structure
 

@@ -44,7 +44,7 @@ Partial Friend Class MainForm3
             ' registered.
             NumericUpDown1.Value = CInt(ini.GetPath("dolorsitamet"))
         End If
-        joystick.SetCurrentButton(NumericUpDown1.Value)                       'eingestellte Adresse an joystick klassen übergeben'
+        joystick.SetAddress(NumericUpDown1.Value)                       'eingestellte Adresse an joystick klassen übergeben'
         ToolStripStatusLabel1.Text = profil.ReadCurrentValue & " " & zentrale.GetStatusText             'Kompletter Status der Zentrale'
         ToolStripStatusLabel2.Text = texte.GetText("SX") & " " & texte.GetText("Command") & " " & texte.GetText("CPU")
         TextBox1.Text = CStr(Lokdecoder.GetLowBits(GetSelectedAddress()))              'zu beginn Fahrstufeanzeige auf die des Lokdecoders einstellen'
@@ -103,12 +103,12 @@ Partial Friend Class MainForm3
         End If
     End Sub
 
-    Private Sub sxevent(ByVal address As Byte, ByVal kind As Byte, ByVal data As Byte)
+    Private Sub sxevent(ByVal address As Byte, ByVal bus As Byte, ByVal data As Byte)
 
         ' Only messages for the selected address or for &H7F refresh the controls; all other
         ' addresses are ignored.
         If address = NumericUpDown1.Value Or address = &H7F Then    'ist die Nachricht für das eingestellte Gerät aus Klasse Lokdecoder ODER ist es Nachricht vom Clock'
-            If kind = 0 Then   'ist es eine Lokdecoder Nachricht' 'Typ Byte-0'
+            If bus = 0 Then   'ist es eine Lokdecoder Nachricht' 'Typ Byte-0'
                 Try 'ruf die Events im Threadsicheren InvokeRequired Modus auf'
                     ' Bus events may arrive on another thread, so the refresh is marshalled to the
                     ' UI thread; any exception from Invoke, for example once the form handle is
@@ -210,7 +210,7 @@ Partial Friend Class MainForm3
             If CBool(flags.GetFlag("Startup")) Then
                 If JToolStripMenuItem.Checked = False Then
                     If joystick.Start Then
-                        joystick.SetCurrentButton(NumericUpDown1.Value)
+                        joystick.SetAddress(NumericUpDown1.Value)
                         JToolStripMenuItem.Checked = True
                     Else
                         JToolStripMenuItem.Checked = False
@@ -406,7 +406,7 @@ Partial Friend Class MainForm3
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         ' A new address is passed to the joystick, and the whole state is refreshed so the
         ' controls show the new address's decoder.
-        joystick.SetCurrentButton(CByte(NumericUpDown1.Value))                       'eingestellte Adresse an joystick klassen übergeben'
+        joystick.SetAddress(CByte(NumericUpDown1.Value))                       'eingestellte Adresse an joystick klassen übergeben'
         If Me.InvokeRequired Then
             Me.Invoke(New MethodInvoker(AddressOf SXstate))                'Status im GUI-Thread aktualisieren'
         Else

@@ -23,7 +23,7 @@ Public Class JoystickTests
         Connect()
         Dim pad As New JoystickInput.JoystickController
         Assert.True(pad.Start())
-        pad.SetCurrentButton(7)
+        pad.SetAddress(7)
         Return pad
     End Function
 

@@ -1,7 +1,7 @@
 Partial Class SettingsDialog
 
     Private WithEvents Decoder As New DeviceController.ConfigurationReader()
-    Private ActualBitFolding As DeviceController.ConfigurationReader.ConfigurationData
+    Private DecoderValues As DeviceController.ConfigurationReader.ConfigurationData
     Private SxConfig As New XmlDataStore.PathSection()
     Private Profiles As New XmlDataStore.ProfileStore()
 
@@ -15,7 +15,7 @@ Partial Class SettingsDialog
         CheckBox5.Checked = _
             CBool(SxConfig.GetPath("DefaultChanges"))
 
-        InitializeKeyboardList()
+        SetDefaults()
         InitializeProfileList()
         ToolStripStatusLabel1.Text = _
             "SX Modu Yapılandırma"
@@ -35,18 +35,18 @@ Partial Class SettingsDialog
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ReadKeyboard()
+        ReadDecoder()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        WriteKeyboard()
+        WriteDecoder()
     End Sub
 
     ''' <summary>
     ''' Button3 is the AcceptButton, so Enter also resets every field to defaults.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        InitializeKeyboardList()
+        SetDefaults()
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
@@ -58,13 +58,13 @@ Partial Class SettingsDialog
     ''' <summary>
     ''' Defaults lie inside each control's range; ComboBox2 gets its third item.
     ''' </summary>
-    Private Sub InitializeKeyboardList()
-        NumericUpDown1.Value = CDec(3)
+    Private Sub SetDefaults()
+        NumericUpDown1.Value = 3
         ComboBox1.Text = "Tuş Takımı"
 
-        NumericUpDown2.Value = CDec(5)
-        NumericUpDown3.Value = CDec(4)
-        NumericUpDown4.Value = CDec(2)
+        NumericUpDown2.Value = 5
+        NumericUpDown3.Value = 4
+        NumericUpDown4.Value = 2
 
         CheckBox4.Checked = False
         CheckBox3.Checked = False
@@ -82,7 +82,7 @@ Partial Class SettingsDialog
     ''' Every input, including Cancel_Button, stays disabled until FinishWrite or FinishRead
     ''' re-enables it, so the dialog cannot close mid-operation.
     ''' </summary>
-    Private Sub WriteKeyboard()
+    Private Sub WriteDecoder()
 
         ToolStripStatusLabel1.Text = "Writing keyboard layout"
         Cursor = Cursors.WaitCursor
@@ -139,7 +139,7 @@ Partial Class SettingsDialog
         Refresh()
     End Sub
 
-    Private Sub ReadKeyboard()
+    Private Sub ReadDecoder()
 
         ToolStripStatusLabel1.Text = _
             "Okuma düzeni klavye"
@@ -164,14 +164,14 @@ Partial Class SettingsDialog
         End If
     End Sub
     Private Sub FinishRead()
-        ActualBitFolding = Decoder.GetSettings()
+        DecoderValues = Decoder.GetSettings()
         If Decoder.WasSuccessful() Then
             ' The range checks here are what keep the NumericUpDown assignments below from
             ' throwing, since setting Value outside Minimum/Maximum raises
             ' ArgumentOutOfRangeException.
-            If IsSixFoldingStepsValid() Then
-                NumericUpDown1.Value = CDec(ActualBitFolding.Channel)
-                Select Case ActualBitFolding.Range
+            If AreValuesValid() Then
+                NumericUpDown1.Value = DecoderValues.Channel
+                Select Case DecoderValues.Range
                     Case 1
                         ComboBox1.Text = _
                             "Tuş Takımı"
@@ -179,32 +179,32 @@ Partial Class SettingsDialog
                         ComboBox1.Text = _
                              "Aksiyon"
                 End Select
-                NumericUpDown2.Value = CDec(ActualBitFolding.Mode)
-                NumericUpDown3.Value = CDec(ActualBitFolding.Rate)
-                NumericUpDown4.Value = CDec(ActualBitFolding.Gain)
+                NumericUpDown2.Value = DecoderValues.Mode
+                NumericUpDown3.Value = DecoderValues.Rate
+                NumericUpDown4.Value = DecoderValues.Gain
                 If Decoder.HasFailed() = False Then
                     CheckBox1.Checked = False
                 End If
                 If CheckBox1.Checked = True Then
-                    CheckBox2.Checked = CBool(ActualBitFolding.InputOne)
-                    CheckBox3.Checked = CBool(ActualBitFolding.InputTwo)
-                    CheckBox4.Checked = CBool(ActualBitFolding.InputThree)
-                    RadioButton1.Checked = CBool(ActualBitFolding.Polarity)
-                    RadioButton2.Checked = Not (CBool(ActualBitFolding.Polarity))
+                    CheckBox2.Checked = DecoderValues.InputOne
+                    CheckBox3.Checked = DecoderValues.InputTwo
+                    CheckBox4.Checked = DecoderValues.InputThree
+                    RadioButton1.Checked = DecoderValues.Polarity
+                    RadioButton2.Checked = Not DecoderValues.Polarity
                     ' Filter 1-4 maps to item index 0-3, e.g. Filter 3 selects Items(2).
                     ComboBox2.Text _
-                        = CStr(ComboBox2.Items(ActualBitFolding.Filter - 1))
+                        = CStr(ComboBox2.Items(DecoderValues.Filter - 1))
                 End If
             Else
                 CheckBox1.Checked = False
                 MsgBox("Error: Key visualizer database file has errors." & vbCrLf & _
                                 "Read keyboard layout:" & vbCrLf & _
                    vbCrLf & _
-                   "Physical Row (Row) = " & CStr(ActualBitFolding.Channel) & _
-                   vbCrLf & "Unit (Unit) = " & CStr(ActualBitFolding.Range) & _
-                   StringTable.GetString(1939074276) & CStr(ActualBitFolding.Mode) & _
-                   vbCrLf & "Column (Column) = " & CStr(ActualBitFolding.Rate) & _
-                   vbCrLf & "Format (format) = " & CStr(ActualBitFolding.Gain), vbExclamation, _
+                   "Physical Row (Row) = " & CStr(DecoderValues.Channel) & _
+                   vbCrLf & "Unit (Unit) = " & CStr(DecoderValues.Range) & _
+                   StringTable.GetString(1939074276) & CStr(DecoderValues.Mode) & _
+                   vbCrLf & "Column (Column) = " & CStr(DecoderValues.Rate) & _
+                   vbCrLf & "Format (format) = " & CStr(DecoderValues.Gain), vbExclamation, _
                      "Language Data")
             End If
         Else
@@ -237,27 +237,27 @@ Partial Class SettingsDialog
     ''' Rate 1-7 (NumericUpDown3), Gain 1-4 (NumericUpDown4), Range 1-2 for the two ComboBox1 items.
     ''' Change both together.
     ''' </summary>
-    Private Function IsSixFoldingStepsValid() As Boolean
-        IsSixFoldingStepsValid = True
-        If ActualBitFolding.Channel > 111 Or ActualBitFolding.Channel < 0 Then
-            IsSixFoldingStepsValid = False
+    Private Function AreValuesValid() As Boolean
+        AreValuesValid = True
+        If DecoderValues.Channel > 111 Or DecoderValues.Channel < 0 Then
+            AreValuesValid = False
         End If
-        If ActualBitFolding.Range > 2 Or ActualBitFolding.Range < 1 Then
-            IsSixFoldingStepsValid = False
+        If DecoderValues.Range > 2 Or DecoderValues.Range < 1 Then
+            AreValuesValid = False
         End If
-        If ActualBitFolding.Mode > 7 Or ActualBitFolding.Mode < 0 Then
-            IsSixFoldingStepsValid = False
+        If DecoderValues.Mode > 7 Or DecoderValues.Mode < 0 Then
+            AreValuesValid = False
         End If
-        If ActualBitFolding.Rate > 7 Or ActualBitFolding.Rate < 1 Then
-            IsSixFoldingStepsValid = False
+        If DecoderValues.Rate > 7 Or DecoderValues.Rate < 1 Then
+            AreValuesValid = False
         End If
-        If ActualBitFolding.Gain > 4 Or ActualBitFolding.Gain < 1 Then
-            IsSixFoldingStepsValid = False
+        If DecoderValues.Gain > 4 Or DecoderValues.Gain < 1 Then
+            AreValuesValid = False
         End If
         ' Filter is checked only with CheckBox1 ticked, matching the only places that index
         ' ComboBox2 with it.
-        If CheckBox1.Checked AndAlso (ActualBitFolding.Filter > 4 Or ActualBitFolding.Filter < 1) Then
-            IsSixFoldingStepsValid = False
+        If CheckBox1.Checked AndAlso (DecoderValues.Filter > 4 Or DecoderValues.Filter < 1) Then
+            AreValuesValid = False
         End If
     End Function
 
@@ -322,60 +322,60 @@ Partial Class SettingsDialog
         Profiles.LoadProfile(ComboBox3.Text)
         ' Key-to-field pairs (RS_Type/Channel, RS_Row/Mode, RS_Column/Rate, RS_Format/Gain) must
         ' stay in step with CreateProfile_Click.
-        ActualBitFolding.Channel = _
+        DecoderValues.Channel = _
             Profiles.ReadByte("RS_Type")
-        ActualBitFolding.Range = _
+        DecoderValues.Range = _
             Profiles.ReadByte("RS_Unit")
-        ActualBitFolding.Mode = _
+        DecoderValues.Mode = _
             Profiles.ReadByte("RS_Row")
-        ActualBitFolding.Rate = _
+        DecoderValues.Rate = _
             Profiles.ReadByte("RS_Column")
-        ActualBitFolding.Gain = _
+        DecoderValues.Gain = _
             Profiles.ReadByte("RS_Format")
 
-        ' When this flag does not match, the extended fields of ActualBitFolding keep earlier
+        ' When this flag does not match, the extended fields of DecoderValues keep earlier
         ' values; they go unused because CheckBox1 is cleared.
         If Profiles.ReadByte("Drive") = CDbl(StringTable.GetString(1939078444)) Then
-            ' CheckBox1 must be set before IsSixFoldingStepsValid runs, because it decides whether
+            ' CheckBox1 must be set before AreValuesValid runs, because it decides whether
             ' Filter is checked. Setting it also toggles GroupBox2 through CheckedChanged.
             CheckBox1.Checked = True
 
-            ActualBitFolding.InputOne = _
+            DecoderValues.InputOne = _
             CBool(Profiles.ReadByte("RS_IIKeyMode_Sag"))
-            ActualBitFolding.InputTwo = _
+            DecoderValues.InputTwo = _
             CBool(Profiles.ReadByte("RS_IIKeyMode_Sol"))
-            ActualBitFolding.InputThree = _
+            DecoderValues.InputThree = _
             CBool(Profiles.ReadByte("RS_IIKeyMode_Enable"))
-            ActualBitFolding.Polarity = _
+            DecoderValues.Polarity = _
             CBool(Profiles.ReadByte("RS_IIKeyMode_KeyMode"))
-            ActualBitFolding.Filter = _
+            DecoderValues.Filter = _
             Profiles.ReadByte("RS_IIKeyMode_Pages")
         Else
             CheckBox1.Checked = False
         End If
 
 
-        If IsSixFoldingStepsValid() Then
+        If AreValuesValid() Then
 
-            NumericUpDown1.Value = CDec(ActualBitFolding.Channel)
-            Select Case ActualBitFolding.Range
+            NumericUpDown1.Value = DecoderValues.Channel
+            Select Case DecoderValues.Range
                 Case 1
                     ComboBox1.Text = "Tuş Takımı"
                 Case 2
                     ComboBox1.Text = "Aksiyon"
             End Select
-            NumericUpDown2.Value = CDec(ActualBitFolding.Mode)
-            NumericUpDown3.Value = CDec(ActualBitFolding.Rate)
-            NumericUpDown4.Value = CDec(ActualBitFolding.Gain)
+            NumericUpDown2.Value = DecoderValues.Mode
+            NumericUpDown3.Value = DecoderValues.Rate
+            NumericUpDown4.Value = DecoderValues.Gain
 
             If CheckBox1.Checked Then
-                CheckBox2.Checked = CBool(ActualBitFolding.InputOne)
-                CheckBox3.Checked = CBool(ActualBitFolding.InputTwo)
-                CheckBox4.Checked = CBool(ActualBitFolding.InputThree)
-                RadioButton1.Checked = CBool(ActualBitFolding.Polarity)
-                RadioButton2.Checked = Not (CBool(ActualBitFolding.Polarity))
+                CheckBox2.Checked = DecoderValues.InputOne
+                CheckBox3.Checked = DecoderValues.InputTwo
+                CheckBox4.Checked = DecoderValues.InputThree
+                RadioButton1.Checked = DecoderValues.Polarity
+                RadioButton2.Checked = Not DecoderValues.Polarity
 
-                ComboBox2.Text = CStr(ComboBox2.Items(ActualBitFolding.Filter - 1))
+                ComboBox2.Text = CStr(ComboBox2.Items(DecoderValues.Filter - 1))
             End If
 
             If SxConfig.GetPath("DefaultChanges") = StringTable.GetString(1939078444) Then
@@ -398,28 +398,28 @@ Partial Class SettingsDialog
 
     End Sub
     Private Sub CreateProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim TempProfile As String
-        TempProfile = String.Empty
+        Dim ProfileName As String
+        ProfileName = String.Empty
 
         If ComboBox3.Text = StringTable.GetString(1939074170) Then
             ' Repeats until ValidProfileName accepts the input.
             Do
-                TempProfile = InputBox("Enter the profile name here," & vbCrLf & _
+                ProfileName = InputBox("Enter the profile name here," & vbCrLf & _
                     "Maximum 255 characters", "Çeşitlilik Profillerin", _
                     StringTable.GetString(1939073920), -1, -1)
-            Loop While ValidProfileName(TempProfile) = False
+            Loop While ValidProfileName(ProfileName) = False
 
             ' InputBox returns an empty string on Cancel; nothing is written then.
-            If TempProfile = String.Empty Then
+            If ProfileName = String.Empty Then
                 Exit Sub
             End If
         Else
 
             ' Any other selection is an existing profile, which is overwritten in place.
-            TempProfile = ComboBox3.Text
+            ProfileName = ComboBox3.Text
         End If
 
-        Profiles.LoadProfile(TempProfile)
+        Profiles.LoadProfile(ProfileName)
         Profiles.WriteByte("RS_Type", CByte(NumericUpDown1.Value))
 
         ' If ComboBox1.Text matches neither item, RS_Unit is not written.
@@ -471,17 +471,17 @@ Partial Class SettingsDialog
         ' The saved profile is reselected so Load and Delete become enabled.
         InitializeProfileList()
         ComboBox3.Text = _
-            TempProfile
+            ProfileName
     End Sub
 
 
     Private Function ValidProfileName(ByVal ProfileName As String) As Boolean
         'Name rules: Maximum 255 characters, no special words
-        Dim evade As Object
-        Dim t As String
+        Dim reserved As Object
+        Dim word As String
 
         ValidProfileName = True
-        evade = New Object() {StringTable.GetString(1939073651), StringTable.GetString(1939073643), _
+        reserved = New Object() {StringTable.GetString(1939073651), StringTable.GetString(1939073643), _
                               StringTable.GetString(1939073635), StringTable.GetString(1939073627), _
                               StringTable.GetString(1939073619), StringTable.GetString(1939073611), _
                               StringTable.GetString(1939073603), "Aksiyon", _
@@ -494,12 +494,12 @@ Partial Class SettingsDialog
             ValidProfileName = False
         End If
 
-        For Each t In evade
+        For Each word In reserved
             ' InStr rejects any name that merely contains a reserved word, not only exact matches.
-            If (InStr(ProfileName, t) > 0) Then
+            If (InStr(ProfileName, word) > 0) Then
                 ValidProfileName = False
             End If
-        Next t
+        Next word
 
     End Function
 #End Region

@@ -54,7 +54,7 @@ Partial Class SettingsDialog
     End Sub
 
 
-#Region "Configure Keyboard"
+#Region "Configure Decoder"
     ''' <summary>
     ''' Defaults lie inside each control's range; ComboBox2 gets its third item.
     ''' </summary>
